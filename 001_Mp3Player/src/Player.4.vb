@@ -136,7 +136,7 @@ Partial Public Class Player
         PictureBox1.Image = My.Resources.music1
         ' The default artwork is written to disk so the "Cover" value points at a file that
         ' exists.
-        PictureBox1.Image.Save(AplicationFolder + "cover.jpg")
+        PictureBox1.Image.Save(System.IO.Path.GetFullPath(AplicationFolder + "cover.jpg"))
         My.Computer.Registry.SetValue(regKey, "Cover", AplicationFolder + "cover.jpg")
         My.Computer.Registry.SetValue(regKey, "Artist", "")
         My.Computer.Registry.SetValue(regKey, "Title", "Aero Glass Mp3 Player")

@@ -81,7 +81,7 @@ Partial Public Class Player
         playiconchage = False
         cover32.Dispose()
         GC.Collect()
-        PictureBox1.Image.Save(AplicationFolder & "cover.jpg")
+        PictureBox1.Image.Save(System.IO.Path.GetFullPath(AplicationFolder & "cover.jpg"))
         ' Stores the path of the saved cover under the current user's registry key.
         Dim s3 As String = "HKEY_CURRENT_USER\software\Torsanix\Aero Glass Player"
         My.Computer.Registry.SetValue(s3, "Cover", AplicationFolder & "cover.jpg")
@@ -346,14 +346,14 @@ Partial Public Class Player
 
     Private Sub UpdateMe()
         Try
-            If My.Computer.Network.Ping("8.8.8.8") Then
+            If My.Computer.Network.Ping(My.Settings.updateHost) Then
                 ' Runs only after the ping succeeds, when more than one calendar day has passed
                 ' since the last check, and only while updateCheck is False. Once this method sets
                 ' updateCheck, later calls do nothing.
                 If DateDiff(DateInterval.Day, My.Settings.updateDATE, System.DateTime.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) > 1 Then
                     If My.Settings.updateCheck = False Then
                         Dim SVs As New WebClient()
-                        SVs.DownloadFile("https://updates.example/update.txt", AplicationFolder & "update.txt")
+                        SVs.DownloadFile(My.Settings.updateAddress, AplicationFolder & "update.txt")
                         Dim fs As New FileStream(AplicationFolder & "update.txt", FileMode.Open, FileAccess.Read)
                         Dim sr As New StreamReader(fs)
                         sr.BaseStream.Seek(0, SeekOrigin.Begin)

@@ -3,14 +3,6 @@ Imports Microsoft.WindowsAPICodePack.Taskbar
 Partial Public Class Player
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Returns an HRESULT, which is 0 on success. The callers here discard it.
-    ''' </summary>
-    <DllImport("dwmapi.dll")> _
-Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As MARGINS) As Integer
-
-    End Function
-
     Private Sub ProgressBar1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dim lbl_info As New libZPlay.TStreamInfo
@@ -560,5 +552,78 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         My.Settings.Last_eq = eqstring
         My.Settings.Save()
 
+    End Sub
+
+    Private Sub PictureBox10_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox10.Click
+        Dim str As String = InputBox("Name", "Save Equalizer").ToString()
+        ' InputBox returns an empty string when cancelled, so nothing is saved in that case. A
+        ' preset is a file holding the eleven slider values as save_eq writes them.
+        If str.Length > 0 Then
+            save_eq()
+            IO.File.WriteAllText(AplicationFolder & str & ".eq", My.Settings.Last_eq)
+        End If
+    End Sub
+
+    Private Sub PictureBox11_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox11.Click
+        ListEqPresets(Eq_menu)
+        Eq_menu.Show(MousePosition.X, MousePosition.Y)
+    End Sub
+
+    Private Sub Eq_menu_ItemClicked(sender As Object, e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles Eq_menu.ItemClicked
+        load_eq(IO.File.ReadAllText(AplicationFolder & e.ClickedItem.Text & ".eq"))
+    End Sub
+
+    Private Sub PictureBox12_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox12.Click
+        ListEqPresets(Eq_menu2)
+        Eq_menu2.Show(MousePosition.X, MousePosition.Y)
+    End Sub
+
+    Private Sub Eq_menu2_ItemClicked(sender As Object, e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles Eq_menu2.ItemClicked
+        IO.File.Delete(AplicationFolder & e.ClickedItem.Text & ".eq")
+    End Sub
+
+    Private Sub ListEqPresets(ByVal menu As ContextMenuStrip)
+        menu.Items.Clear()
+        For Each preset As IO.FileInfo In New IO.DirectoryInfo(AplicationFolder).GetFiles("*.eq")
+            menu.Items.Add(IO.Path.GetFileNameWithoutExtension(preset.Name))
+        Next
+    End Sub
+
+    Private Sub load_eq(Optional ByVal eqstring As String = Nothing)
+        ' Reads the eleven values in save_eq's order, My.Settings.Last_eq unless a preset is given.
+        ' Each assignment raises the slider's ValueChanged, which gives the gain to the player.
+        If eqstring Is Nothing Then eqstring = My.Settings.Last_eq
+        Dim values() As String = eqstring.Split(","c)
+        Dim sliders() As TrackBar = {TrackBar1, TrackBar2, TrackBar3, TrackBar4, TrackBar5, TrackBar6, TrackBar7, TrackBar8, TrackBar9, TrackBar10, TrackBar11}
+        For i As Integer = 0 To sliders.Length - 1
+            sliders(i).Value = values(i)
+        Next
+    End Sub
+
+    Private Sub PicClear_Click(sender As System.Object, e As System.EventArgs) Handles PicClear.Click
+        ListClear()
+        ResetColumn()
+    End Sub
+
+    Private Sub reg_timer_Tick(sender As System.Object, e As System.EventArgs) Handles reg_timer.Tick
+        ' The widget writes its commands to "Function" and reads the flags "1" playing, "2" paused
+        ' and "3" stopped. The command is cleared before it runs, so it runs once.
+        Dim regKey As String = "HKEY_CURRENT_USER\software\Torsanix\Aero Glass Player"
+        Dim command As String = My.Computer.Registry.GetValue(regKey, "Function", "")
+        If command <> "" Then My.Computer.Registry.SetValue(regKey, "Function", "")
+        Select Case command
+            Case "next"
+                picNext_Click(Nothing, Nothing)
+            Case "prev"
+                picPrev_Click(Nothing, Nothing)
+            Case "play"
+                PicPlay_Click(Nothing, Nothing)
+            Case "exit"
+                Close()
+                Exit Sub
+        End Select
+        My.Computer.Registry.SetValue(regKey, "1", CStr(playing))
+        My.Computer.Registry.SetValue(regKey, "2", CStr(pause))
+        My.Computer.Registry.SetValue(regKey, "3", CStr(stoped))
     End Sub
 End Class

@@ -106,19 +106,6 @@ Partial Public Class Player
     Integer, ByVal lParam As Integer) As Integer
     End Function
 
-    ''' <summary>
-    ''' dwmapi.dll exists only on Windows Vista and later. On older systems the first call throws
-    ''' DllNotFoundException, so any caller has to tolerate that. The return value is an HRESULT,
-    ''' where zero means success.
-    ''' </summary>
-    Declare Function DwmExtendFrameIntoClientArea Lib "dwmapi.dll" (ByVal hWnd As IntPtr, ByRef pMarinset As MARGINS) As Integer
-
-    ''' <summary>
-    ''' Declared Unicode, so both strings are marshaled as UTF-16 to match the wide-character
-    ''' signature.
-    ''' </summary>
-    Declare Unicode Function SetWindowTheme Lib "uxtheme" (ByVal hWnd As IntPtr, ByVal textSubAppName As String, ByVal textSubIdList As String) As Integer
-
     <DllImport("dwmapi.dll", EntryPoint:="DwmGetColorizationColor")> _
     Private Shared Sub DwmGetColorizationColor( _
                     ByRef ColorizationColor As UInt32, _
@@ -207,10 +194,10 @@ Partial Public Class Player
     ''' </summary>
     Dim ApplicationPath As String = GetAppPath()
     ''' <summary>
-    ''' Index of the last backslash, or -1 when there is none. For "C:\Apps\Player.exe" it is 7, so
-    ''' the folder part is the first 8 characters.
+    ''' Index of the last backslash (or slash, in Mono's paths), or -1 when there is none. For
+    ''' "C:\Apps\Player.exe" it is 7, so the folder part is the first 8 characters.
     ''' </summary>
-    Dim intPos As Integer = ApplicationPath.LastIndexOfAny("\")
+    Dim intPos As Integer = ApplicationPath.LastIndexOfAny("\/")
     ''' <summary>
     ''' Resolves to the roaming AppData folder. The trailing backslash lets file names be appended
     ''' directly without another separator.

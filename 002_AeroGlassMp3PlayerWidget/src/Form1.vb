@@ -200,7 +200,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             Next
         End If
         If start = True Then
-            Start(Application.StartupPath + "\Aero Glass Mp3 Player.exe")
+            Process.Start(Application.StartupPath + "\Aero Glass Mp3 Player.exe")
         End If
         ' "Function" carries commands to the player. The buttons write "next", "prev" or "play",
         ' and the menu writes "exit".
@@ -252,9 +252,9 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
         BringToTop2()
         ' The flags are read after the icon decision, so each tick acts on values read one tick
         ' (50 ms) earlier.
-        playing = My.Computer.Registry.GetValue(reg, "1", "")
-        pause = My.Computer.Registry.GetValue(reg, "2", "")
-        stoped = My.Computer.Registry.GetValue(reg, "3", "")
+        playing = My.Computer.Registry.GetValue(reg, "1", Nothing)
+        pause = My.Computer.Registry.GetValue(reg, "2", Nothing)
+        stoped = My.Computer.Registry.GetValue(reg, "3", Nothing)
 
 
     End Sub

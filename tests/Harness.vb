@@ -1,0 +1,156 @@
+Imports System.IO
+Imports System.Reflection
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the forms as My.Application starts them and lets their timers run. Every test begins
+''' from the default settings, an empty registry key and an empty player folder.
+''' </summary>
+Public Module Harness
+    Public ReadOnly Data As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data")
+    Public Const RegKey As String = "HKEY_CURRENT_USER\software\Torsanix\Aero Glass Player"
+
+    Public Sub Prepare()
+        Registry.CurrentUser.DeleteSubKeyTree("software\Torsanix", False)
+        For Each oldFile As String In Directory.GetFiles(PlayerFolder())
+            File.Delete(oldFile)
+        Next
+        Dim settings As Mp3Player.My.MySettings = Mp3Player.My.MySettings.Default
+        ' Mono's Reset writes empty values unless the settings were read first.
+        If settings.Volume >= 0 Then settings.Reset()
+        ' No test may reach the network: the update check asks this machine.
+        settings.updateHost = "127.0.0.1"
+        settings.updateAddress = "http://127.0.0.1:9/update.txt"
+        settings.Save()
+        If AeroGlassMp3PlayerWidget.My.MySettings.Default.MainFormLocation.X >= 0 Then AeroGlassMp3PlayerWidget.My.MySettings.Default.Reset()
+    End Sub
+
+    ''' <summary>Where the player keeps its playlists, presets and cover.</summary>
+    Public Function PlayerFolder() As String
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "AeroGlass Mp3 Player")
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    Public Function Song(ByVal name As String) As String
+        Return Path.Combine(Data, name)
+    End Function
+
+    ''' <summary>Makes and shows the player with these files as its command line.</summary>
+    Public Function StartPlayer(ParamArray files As String()) As Mp3Player.Player
+        Dim form As New Mp3Player.Player()
+        SetField(form, "CommandLineArgs", New ObjectModel.ReadOnlyCollection(Of String)(files))
+        form.Show()
+        Pump(300)
+        Return form
+    End Function
+
+    ''' <summary>Runs a test on a player started with these files, and closes it after.</summary>
+    Public Sub WithPlayer(ByVal test As Action(Of Mp3Player.Player), ParamArray files As String())
+        Dim form As Mp3Player.Player = StartPlayer(files)
+        Try
+            test(form)
+        Finally
+            form.Close()
+            Pump(50)
+        End Try
+    End Sub
+
+    ''' <summary>The sound library object the player plays through.</summary>
+    Public Function Sound(ByVal form As Mp3Player.Player) As Mp3Player.libZPlay.ZPlay
+        Return CType(GetField(form, "player"), Mp3Player.libZPlay.ZPlay)
+    End Function
+
+    Public Function Position(ByVal form As Mp3Player.Player) As Integer
+        Dim time As New Mp3Player.libZPlay.TStreamTime()
+        Sound(form).GetPosition(time)
+        Return time.sec
+    End Function
+
+    ''' <summary>What the taskbar stand-in printed while the action ran.</summary>
+    Public Function TaskbarLines(ByVal action As Action) As String
+        Dim saved As TextWriter = Console.Out
+        Dim printed As New StringWriter()
+        Console.SetOut(printed)
+        Try
+            action()
+        Finally
+            Console.SetOut(saved)
+        End Try
+        Return printed.ToString()
+    End Function
+
+    ''' <summary>Lets the forms handle their messages and timers for a while.</summary>
+    Public Sub Pump(ByVal milliseconds As Integer)
+        Dim clock As Stopwatch = Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While clock.ElapsedMilliseconds < milliseconds
+    End Sub
+
+    Public Function GetField(ByVal target As Object, ByVal name As String) As Object
+        Return FindField(target.GetType(), name).GetValue(target)
+    End Function
+
+    Public Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        FindField(target.GetType(), name).SetValue(target, value)
+    End Sub
+
+    ''' <summary>Calls a handler or protected method of a control, as its event would.</summary>
+    Public Function CallMember(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    Private Function FindField(ByVal type As Type, ByVal name As String) As FieldInfo
+        Dim field As FieldInfo = Nothing
+        Do While field Is Nothing
+            field = type.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+            type = type.BaseType
+        Loop
+        Return field
+    End Function
+End Module
+
+''' <summary>
+''' Answers the next dialog the form opens (InputBox, MsgBox) from a timer of the same thread, as a
+''' person would: types the text, if any, and clicks the button.
+''' </summary>
+Public Class Answer
+    Private WithEvents clock As New Timer() With {.Interval = 50}
+    Private ReadOnly text As String
+    Private ReadOnly button As String
+
+    Public Sub New(ByVal button As String, Optional ByVal text As String = Nothing)
+        Me.button = button
+        Me.text = text
+        clock.Start()
+    End Sub
+
+    Private Sub clock_Tick(sender As Object, e As EventArgs) Handles clock.Tick
+        For Each dialog As Form In Application.OpenForms
+            If Not dialog.Modal Then Continue For
+            For Each control As Control In AllControls(dialog)
+                If TypeOf control Is TextBox AndAlso text IsNot Nothing Then control.Text = text
+            Next
+            For Each control As Control In AllControls(dialog)
+                If TypeOf control Is Button AndAlso control.Text.Replace("&", "") = button Then
+                    clock.Stop()
+                    CType(control, Button).PerformClick()
+                    Exit Sub
+                End If
+            Next
+        Next
+    End Sub
+
+    Private Shared Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        For Each child As Control In parent.Controls
+            Yield child
+            For Each grandchild As Control In AllControls(child)
+                Yield grandchild
+            Next
+        Next
+    End Function
+End Class
