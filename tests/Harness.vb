@@ -122,6 +122,7 @@ Public Class Answer
     Private WithEvents clock As New Timer() With {.Interval = 50}
     Private ReadOnly text As String
     Private ReadOnly button As String
+    Private ticks As Integer
 
     Public Sub New(ByVal button As String, Optional ByVal text As String = Nothing)
         Me.button = button
@@ -130,10 +131,17 @@ Public Class Answer
     End Sub
 
     Private Sub clock_Tick(sender As Object, e As EventArgs) Handles clock.Tick
+        ticks += 1
         For Each dialog As Form In Application.OpenForms
             If Not dialog.Modal Then Continue For
+            ' A dialog without that button is cancelled, so that a failing test does not hang.
+            If ticks > 100 Then
+                clock.Stop()
+                dialog.DialogResult = DialogResult.Cancel
+                Exit Sub
+            End If
             For Each control As Control In AllControls(dialog)
-                If TypeOf control Is TextBox AndAlso text IsNot Nothing Then control.Text = text
+                If (TypeOf control Is TextBox OrElse TypeOf control Is ComboBox) AndAlso text IsNot Nothing Then control.Text = text
             Next
             For Each control As Control In AllControls(dialog)
                 If TypeOf control Is Button AndAlso control.Text.Replace("&", "") = button Then

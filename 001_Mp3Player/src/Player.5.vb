@@ -519,7 +519,7 @@ Partial Public Class Player
     Private Sub QuickListTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuickListTool.Click
         ' List names that start with "!" are left out of the load, replace and remove menus, so
         ' the quick list only appears through its own menu items.
-        SaveList(AplicationFolder & "!QuickList!.m3u")
+        SaveList(AplicationFolder & "!Quicklist!.m3u")
     End Sub
 
     Private Sub QuickListLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadQuickListTool.Click

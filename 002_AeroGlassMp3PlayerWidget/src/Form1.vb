@@ -127,7 +127,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             ' source disposed and the list cleared while Panel2 keeps showing the cover, and the
             ' file is not left open.
             ImageList1.Images.Add(vImage)
-            Panel2.BackgroundImage = ImageList1.Images(0)
+            Panel2.BackgroundImage = ImageList1.Images(ImageList1.Images.Count - 1)
             fs.Close()
             vImage.Dispose()
             ImageList1.Images.Clear()
