@@ -200,7 +200,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             Next
         End If
         If start = True Then
-            Process.Start(Application.StartupPath + "\Aero Glass Mp3 Player.exe")
+            Process.Start(Path.GetFullPath(Application.StartupPath + "\Aero Glass Mp3 Player.exe"))
         End If
         ' "Function" carries commands to the player. The buttons write "next", "prev" or "play",
         ' and the menu writes "exit".
