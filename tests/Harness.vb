@@ -91,6 +91,15 @@ Public Module Harness
         Loop While clock.ElapsedMilliseconds < milliseconds
     End Sub
 
+    ''' <summary>Lets the forms run until the condition holds, for some seconds at the most.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim clock As Stopwatch = Stopwatch.StartNew()
+        Do Until condition() OrElse clock.ElapsedMilliseconds > 4000
+            Pump(20)
+        Loop
+        Return condition()
+    End Function
+
     Public Function GetField(ByVal target As Object, ByVal name As String) As Object
         Return FindField(target.GetType(), name).GetValue(target)
     End Function

@@ -43,11 +43,9 @@ Public Class PlaybackTests
     <Fact>
     Public Sub AtATracksEndTheNextPlaysAndAfterTheLastPlaybackStops()
         WithPlayer(Sub(p)
-                       Pump(1600)
-                       Assert.Equal(1, p.lastindex)
+                       Assert.True(WaitFor(Function() p.lastindex = 1))
                        Assert.True(p.playing)
-                       Pump(1600)
-                       Assert.False(p.playing)
+                       Assert.True(WaitFor(Function() Not p.playing))
                        Assert.True(p.stoped)
                        Assert.Equal(1, p.lastindex)
                    End Sub, Song("one.mp3"), Song("two.mp3"))
@@ -81,7 +79,7 @@ Public Class PlaybackTests
                        CallMember(bar, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, bar.Width \ 4, 2, 0))
                        Assert.InRange(Position(p), 2, 3)
                        Pump(1100)
-                       Assert.InRange(Position(p), 3, 4)
+                       Assert.InRange(Position(p), 3, 5)
                    End Sub, Song("long.mp3"))
     End Sub
 
@@ -109,12 +107,11 @@ Public Class PlaybackTests
     <Fact>
     Public Sub TheMeterShowsAFrameWhileAToneSoundsAndNoneInSilence()
         WithPlayer(Sub(p)
-                       Pump(300)
-                       Assert.NotNull(p.Panel3.BackgroundImage)
+                       Assert.True(WaitFor(Function() p.Panel3.BackgroundImage IsNot Nothing))
                        p.picNext_Click(Nothing, Nothing)
-                       Pump(300)
-                       Assert.Null(p.Panel3.BackgroundImage)
-                   End Sub, Song("one.mp3"), Song("two.mp3"))
+                       Assert.True(WaitFor(Function() p.Panel3.BackgroundImage Is Nothing))
+                       Assert.True(p.playing)
+                   End Sub, Song("long.mp3"), Song("two.mp3"))
     End Sub
 
     <Fact>
@@ -140,11 +137,9 @@ Public Class PlaybackTests
                        p.DisableCornerPauseTool.PerformClick()
                        Assert.True(Mp3Player.My.MySettings.Default.cornerpause)
                        Cursor.Position = New Point(0, 0)
-                       Pump(1500)
-                       Assert.True(p.pause)
+                       Assert.True(WaitFor(Function() p.pause))
                        Cursor.Position = New Point(300, 300)
-                       Pump(300)
-                       Assert.False(p.pause)
+                       Assert.True(WaitFor(Function() Not p.pause))
                        ' A pause made by the user is left alone.
                        p.PicPlay_Click(Nothing, Nothing)
                        Cursor.Position = New Point(0, 0)

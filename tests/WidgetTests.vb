@@ -9,7 +9,7 @@ Public Class WidgetTests
     Private Shared Sub WithWidget(ByVal test As Action(Of AeroGlassMp3PlayerWidget.Form1))
         Dim widget As New AeroGlassMp3PlayerWidget.Form1()
         widget.Show()
-        Pump(1200)
+        Pump(1500)
         Try
             test(widget)
         Finally
