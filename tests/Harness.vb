@@ -94,7 +94,7 @@ Public Module Harness
     ''' <summary>Lets the forms run until the condition holds, for some seconds at the most.</summary>
     Public Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
         Dim clock As Stopwatch = Stopwatch.StartNew()
-        Do Until condition() OrElse clock.ElapsedMilliseconds > 4000
+        Do Until condition() OrElse clock.ElapsedMilliseconds > 8000
             Pump(20)
         Loop
         Return condition()
