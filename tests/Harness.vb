@@ -82,13 +82,30 @@ Public Module Harness
         Return printed.ToString()
     End Function
 
-    ''' <summary>Lets the forms handle their messages and timers for a while.</summary>
+    ''' <summary>
+    ''' Lets the forms handle their messages and timers for a while, as Application.DoEvents does but
+    ''' one message at a time. DoEvents returns only once no message is left, which under Mono the
+    ''' meter's 10 ms timer, drawing on each tick, can put off until the track ends.
+    ''' </summary>
     Public Sub Pump(ByVal milliseconds As Integer)
         Dim clock As Stopwatch = Stopwatch.StartNew()
-        Do
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop While clock.ElapsedMilliseconds < milliseconds
+        Dim queue As Object = CallPlatform("StartLoop", {Threading.Thread.CurrentThread})
+        ' Mono fires timers only inside DoEvents or Application.Run.
+        InDoEvents.SetValue(Nothing, True)
+        Try
+            Do
+                Dim peek As Object() = {queue, Activator.CreateInstance(MessageType), IntPtr.Zero, 0, 0, 1UI}
+                If CBool(CallPlatform("PeekMessage", peek)) Then
+                    Dim message As Object() = {peek(1)}
+                    CallPlatform("TranslateMessage", message)
+                    CallPlatform("DispatchMessage", message)
+                Else
+                    Threading.Thread.Sleep(5)
+                End If
+            Loop While clock.ElapsedMilliseconds < milliseconds
+        Finally
+            InDoEvents.SetValue(Nothing, False)
+        End Try
     End Sub
 
     ''' <summary>Lets the forms run until the condition holds, for some seconds at the most.</summary>
@@ -98,6 +115,15 @@ Public Module Harness
             Pump(20)
         Loop
         Return condition()
+    End Function
+
+    Private ReadOnly Platform As Type = GetType(Application).Assembly.GetType("System.Windows.Forms.XplatUI")
+    Private ReadOnly MessageType As Type = GetType(Application).Assembly.GetType("System.Windows.Forms.MSG")
+    Private ReadOnly InDoEvents As FieldInfo = GetType(Application).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("in_doevents", BindingFlags.Static Or BindingFlags.NonPublic)
+
+    ''' <summary>Calls the message loop functions of Mono's Windows Forms, which Application.Run uses.</summary>
+    Private Function CallPlatform(ByVal name As String, ByVal args As Object()) As Object
+        Return Platform.GetMethod(name, BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, args)
     End Function
 
     Public Function GetField(ByVal target As Object, ByVal name As String) As Object
@@ -124,14 +150,17 @@ Public Module Harness
 End Module
 
 ''' <summary>
-''' Answers the next dialog the form opens (InputBox, MsgBox) from a timer of the same thread, as a
-''' person would: types the text, if any, and clicks the button.
+''' Answers the next dialog the form opens (InputBox, MsgBox, a file dialog) from a timer of the same
+''' thread, as a person would: types the text, if any, and clicks the button. A dialog still open
+''' some seconds later (one without that button, or a message the answer brought up) is
+''' cancelled, so that a failing test does not hang.
 ''' </summary>
 Public Class Answer
     Private WithEvents clock As New Timer() With {.Interval = 50}
     Private ReadOnly text As String
     Private ReadOnly button As String
     Private ticks As Integer
+    Private asked As Form
 
     Public Sub New(ByVal button As String, Optional ByVal text As String = Nothing)
         Me.button = button
@@ -140,26 +169,28 @@ Public Class Answer
     End Sub
 
     Private Sub clock_Tick(sender As Object, e As EventArgs) Handles clock.Tick
+        If asked IsNot Nothing AndAlso Not asked.Visible Then clock.Stop()
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(form) form.Modal AndAlso form.Visible)
+        If dialog Is Nothing OrElse Not clock.Enabled Then Exit Sub
         ticks += 1
-        For Each dialog As Form In Application.OpenForms
-            If Not dialog.Modal Then Continue For
-            ' A dialog without that button is cancelled, so that a failing test does not hang.
-            If ticks > 100 Then
-                clock.Stop()
-                dialog.DialogResult = DialogResult.Cancel
-                Exit Sub
-            End If
+        If ticks > 100 Then
+            ticks = 0
+            asked = dialog
+            dialog.DialogResult = DialogResult.Cancel
+        ElseIf ticks = 4 AndAlso asked Is Nothing Then
+            ' The dialog has settled. The click runs after this tick, so that a dialog it opens is watched too.
             For Each control As Control In AllControls(dialog)
                 If (TypeOf control Is TextBox OrElse TypeOf control Is ComboBox) AndAlso text IsNot Nothing Then control.Text = text
             Next
             For Each control As Control In AllControls(dialog)
                 If TypeOf control Is Button AndAlso control.Text.Replace("&", "") = button Then
-                    clock.Stop()
-                    CType(control, Button).PerformClick()
+                    asked = dialog
+                    ticks = 0
+                    dialog.BeginInvoke(New MethodInvoker(AddressOf CType(control, Button).PerformClick))
                     Exit Sub
                 End If
             Next
-        Next
+        End If
     End Sub
 
     Private Shared Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)

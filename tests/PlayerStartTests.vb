@@ -32,18 +32,18 @@ Public Class PlayerStartTests
     Public Sub FilesOnTheCommandLineFillTheListFromTheirTagsAndTheFirstPlays()
         WithPlayer(Sub(p)
                        Assert.Equal(2, p.ListView1.Items.Count)
-                       Assert.Equal("First Song - The Artist (00:01)", p.ListView1.Items(0).SubItems(2).Text)
+                       Assert.Equal("Long Song - Another Artist (00:12)", p.ListView1.Items(0).SubItems(2).Text)
                        Assert.Equal("Other Band - Second Song (00:01)", p.ListView1.Items(1).SubItems(3).Text)
                        Assert.Equal(Song("two.mp3"), p.ListView1.Items(1).SubItems(4).Text)
                        Assert.True(p.playing)
                        Assert.Equal(0, p.lastindex)
-                       Assert.Equal("First Song - The Artist - Glass Player", p.Text)
-                       Assert.Equal("First Song", p.lblTitle.Text)
-                       Assert.Equal("The Artist", p.lblArtist.Text)
+                       Assert.Equal("Long Song - Another Artist - Glass Player", p.Text)
+                       Assert.Equal("Long Song", p.lblTitle.Text)
+                       Assert.Equal("Another Artist", p.lblArtist.Text)
                        Assert.NotNull(p.PicTitle.Image)
                        ' The cover comes from the tag: the test file carries a red picture.
                        Assert.Equal(Color.Red.ToArgb() And &HF0F0F0, CType(p.PictureBox1.Image, Bitmap).GetPixel(4, 4).ToArgb() And &HF0F0F0)
-                   End Sub, Song("one.mp3"), Song("two.mp3"), Song("notes.txt"))
+                   End Sub, Song("long.mp3"), Song("two.mp3"), Song("notes.txt"))
     End Sub
 
     <Fact>
