@@ -80,6 +80,11 @@ Public Class PlaybackTests
                        Assert.InRange(Position(p), 2, 3)
                        Pump(1100)
                        Assert.InRange(Position(p), 3, 5)
+                       ' A press and click on the bar's last pixels seek near the end.
+                       Dim atTheEnd As New MouseEventArgs(MouseButtons.Left, 1, bar.Width - 2, 2, 0)
+                       CallMember(bar, "OnMouseDown", atTheEnd)
+                       CallMember(bar, "OnMouseClick", atTheEnd)
+                       Assert.InRange(Position(p), 11, 12)
                    End Sub, Song("long.mp3"))
     End Sub
 

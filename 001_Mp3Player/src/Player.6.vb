@@ -769,9 +769,9 @@ Partial Public Class Player
             num2 = e.X
             Select Case num2
                 Case Is > 0 And e.X < ProgressBar1.Width 'If Locaiton Is More Than 0 And Less Than ProgressBar Size
-                    ' Setting the value one step past the target and then back makes the themed
-                    ' progress bar draw the new value at once instead of animating toward it.
-                    ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum) + 1
+                    ' Setting the value one step past the target (at most Maximum) and then back makes
+                    ' the themed progress bar draw the new value at once instead of animating toward it.
+                    ProgressBar1.Value = Math.Min((e.X / ProgressBar1.Width) * (ProgressBar1.Maximum) + 1, ProgressBar1.Maximum)
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum)
                     Exit Select
                 Case Is < 0 Or e.X = 0 'If Locaiton Is Less Than 0
