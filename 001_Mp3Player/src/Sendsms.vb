@@ -6,7 +6,7 @@ Public Class Sendsms
     Inherits System.Windows.Forms.Form
 
     Public Sub sendtxt(ByVal windowHandle As Integer, ByVal text As String)
-        For Each character As Char In text
+        For Each character As Char In If(text, "")
             Player.SendMessage(windowHandle, 1024, 0, AscW(character))
         Next
         Player.SendMessage(windowHandle, 1024, 0, 0)
