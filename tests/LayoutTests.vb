@@ -47,10 +47,17 @@ Public Class LayoutTests
     <Fact>
     Public Sub ThePlaylistOpensAndClosesAndItsTabsAndTheAboutPanelSwitch()
         WithPlayer(Sub(p)
+                       Dim buttonPlace As Integer = p.ShowPlaylist.Bounds.X
                        p.ShowPlaylist.PerformClick()
                        Assert.True(WaitFor(Function() p.Height >= 475))
                        Assert.True(p.playlistToolStrip.Checked)
-                       p.eqToolStrip.PerformClick()
+                       ' The equalizer tab lies in sight, and a click on it there shows the equalizer.
+                       Dim tab As Rectangle = p.eqToolStrip.Bounds
+                       Assert.True(p.ToolStrip1.ClientRectangle.Contains(tab))
+                       Dim press As New MouseEventArgs(MouseButtons.Left, 1, tab.X + 5, tab.Y + 5, 0)
+                       CallMember(p.ToolStrip1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, tab.X + 5, tab.Y + 5, 0))
+                       CallMember(p.ToolStrip1, "OnMouseDown", press)
+                       CallMember(p.ToolStrip1, "OnMouseUp", press)
                        Assert.True(p.Panel_Eq.Visible)
                        p.playlistToolStrip.PerformClick()
                        Assert.False(p.Panel_Eq.Visible)
@@ -58,9 +65,16 @@ Public Class LayoutTests
                        Assert.True(p.Panel_about.Visible)
                        CallMember(p.aboutPicPlay, "OnClick", EventArgs.Empty)
                        Assert.False(p.Panel_about.Visible)
+                       ' Either link hands its address on and closes the panel; the player stays open.
+                       For Each link As PictureBox In {p.PictureBox5, p.PictureBox6}
+                           CallMember(p.Label1, "OnClick", EventArgs.Empty)
+                           CallMember(link, "OnClick", EventArgs.Empty)
+                           Assert.False(p.Panel_about.Visible)
+                       Next
                        p.ShowPlaylist.PerformClick()
                        Assert.True(WaitFor(Function() p.Height <= 249))
                        Assert.False(p.playlistToolStrip.Visible)
+                       Assert.Equal(buttonPlace, p.ShowPlaylist.Bounds.X)
                    End Sub)
     End Sub
 End Class

@@ -32,12 +32,15 @@ Public Class ListTests
                        CallMember(p.ListView1, "OnDragDrop", Drop(Song("one.mp3"), Song("two.mp3")))
                        Assert.Equal("1 Long|2 First|3 Second", Titles(p))
                        Assert.Equal("Long Song", p.lblTitle.Text)
-                       ' The third row dragged onto the first goes before it; the playing row follows.
-                       p.ListView1.Items(2).Selected = True
+                       ' The third row, pressed and dragged onto the first, goes before it; the playing row follows.
+                       Dim rows As Control = CType(GetField(p.ListView1, "item_control"), Control)
+                       CallMember(rows, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, p.ListView1.Items(2).Bounds.Y + 2 - rows.Top, 0))
                        Dim target As Point = p.ListView1.PointToScreen(p.ListView1.Items(0).Bounds.Location + New Size(5, 2))
                        CallMember(p.ListView1, "OnDragDrop", New DragEventArgs(New DataObject(p.ListView1.SelectedItems), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
                        Assert.Equal("1 Second|2 Long|3 First", Titles(p))
                        Assert.Equal(1, p.lastindex)
+                       ' The drag took the release, so the next press, on the list's empty part, still has that row.
+                       CallMember(rows, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, rows.Height - 5, 0))
                    End Sub, Song("long.mp3"))
     End Sub
 

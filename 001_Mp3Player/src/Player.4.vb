@@ -353,6 +353,9 @@ Partial Public Class Player
                 Dim dragItemCopy = CType(selectedItem.Clone(), ListViewItem)
                 ListView1.Items.Insert(destinationIndex, dragItemCopy)
                 ListView1.Items.Remove(selectedItem)
+                ' Mono's ListView holds on to the row pressed before the drag, as the drag took its release,
+                ' so that row itself takes its copy's place.
+                ListView1.Items(dragItemCopy.Index) = selectedItem
 
             Next
             For i As Integer = 0 To ListView1.Items.Count - 1

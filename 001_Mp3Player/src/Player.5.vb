@@ -463,6 +463,7 @@ Partial Public Class Player
             ShowPlaylist.Margin = NarrowMargin
             showto_pannel = False
         End If
+        ToolStrip1.PerformLayout() ' Mono lays the strip out before the new margin counts
         listTimer.Start()
         Panel_about.Visible = False
     End Sub

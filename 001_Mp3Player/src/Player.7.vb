@@ -125,7 +125,10 @@ Partial Public Class Player
 
     End Sub
     Private Sub website_Click(sender As Object, e As System.EventArgs) Handles PictureBox5.Click
-        Process.Start("http://gallery.example/player-about")
+        Try
+            Process.Start("xdg-open", "http://gallery.example/player-about") ' Mono opens no web address itself
+        Catch ex As Exception
+        End Try
         ' After the site opens, the about panel is closed through the same handler as its play
         ' button.
         PictureBox2_Click(sender, e)
@@ -148,7 +151,10 @@ Partial Public Class Player
     End Sub
 
     Private Sub DRAVILIX_Click(sender As Object, e As System.EventArgs) Handles PictureBox6.Click
-        Process.Start("http://gallery.example/player-about")
+        Try
+            Process.Start("xdg-open", "http://gallery.example/player-about")
+        Catch ex As Exception
+        End Try
         PictureBox2_Click(sender, e)
 
     End Sub
