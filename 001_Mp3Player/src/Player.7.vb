@@ -151,11 +151,7 @@ Partial Public Class Player
     End Sub
 
     Private Sub DRAVILIX_Click(sender As Object, e As System.EventArgs) Handles PictureBox6.Click
-        Try
-            Process.Start("xdg-open", "http://gallery.example/player-about")
-        Catch ex As Exception
-        End Try
-        PictureBox2_Click(sender, e)
+        website_Click(sender, e) ' the same address, and the panel closes
 
     End Sub
 
