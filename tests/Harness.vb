@@ -14,6 +14,8 @@ Public Module Harness
 
     Public Sub Prepare()
         Registry.CurrentUser.DeleteSubKeyTree("software\Torsanix", False)
+        ' Mono's dialogs reopen the folder they last showed, which may be a test output folder that is gone.
+        File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono", "mwf_config"))
         For Each oldFile As String In Directory.GetFiles(PlayerFolder())
             File.Delete(oldFile)
         Next
