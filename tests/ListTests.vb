@@ -77,6 +77,11 @@ Public Class ListTests
                        ' The next file added lands after the remaining row.
                        p.addFile(Song("two.mp3"))
                        Assert.Equal("1 First|2 Second", Titles(p))
+                       ' With no row selected, Backspace and the menu remove nothing.
+                       p.ListView1.SelectedItems.Clear()
+                       CallMember(p.ListView1, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Back)))
+                       p.RemoveFromListToolStripMenuItem.PerformClick()
+                       Assert.Equal("1 First|2 Second", Titles(p))
                    End Sub, Song("long.mp3"), Song("one.mp3"), Song("two.mp3"))
     End Sub
 
@@ -140,6 +145,10 @@ Public Class ListTests
         WithPlayer(Sub(p)
                        CallMember(p.PicClear, "OnClick", EventArgs.Empty)
                        Assert.Equal(0, p.ListView1.Items.Count)
+                       ' Sorting and shuffle on or off leave an empty list alone.
+                       p.ArtistToolStripMenuItem.PerformClick()
+                       p.PicShuff_Click(Nothing, Nothing)
+                       p.PicShuff_Click(Nothing, Nothing)
                        p.addFile(Song("two.mp3"))
                        Assert.Equal("1 Second", Titles(p))
                    End Sub, Song("one.mp3"), Song("two.mp3"))

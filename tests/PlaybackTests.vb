@@ -74,6 +74,9 @@ Public Class PlaybackTests
                        Dim bar As ProgressBar = p.ProgressBar1
                        CallMember(bar, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, bar.Width \ 2, 2, 0))
                        Assert.InRange(Position(p), 5, 6)
+                       ' Another button's release does not seek.
+                       CallMember(bar, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, bar.Width - 2, 2, 0))
+                       Assert.InRange(Position(p), 5, 6)
                        ' Dragging stores the target and the release seeks there.
                        CallMember(bar, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, bar.Width \ 4, 2, 0))
                        CallMember(bar, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, bar.Width \ 4, 2, 0))

@@ -398,6 +398,7 @@ Partial Public Class Player
                 Dim r As Integer = ListView1.SelectedIndices.Item(0)
                 PlayFile(r)
             Case Keys.Back
+                If ListView1.SelectedIndices.Count = 0 Then Exit Sub
                 Dim removeindex As Integer = ListView1.SelectedIndices.Item(0)
                 ' Removing the playing item moves the marker to the previous item, or keeps it at
                 ' 0 for the first one. Removing an earlier item shifts the marker down by one to

@@ -25,6 +25,7 @@ Partial Public Class Player
     End Sub
     Private Sub RemoveFromListToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RemoveFromListToolStripMenuItem.Click
         '------------------------------------------------------------------Sub RemoveFromListToolStripMenuItem_Click
+        If ListView1.SelectedIndices.Count = 0 Then Exit Sub ' the menu also opens on the list's empty part
         Dim removeindex As Integer = ListView1.SelectedIndices.Item(0) 'gets the files index
         Dim index As Integer
 
@@ -64,10 +65,12 @@ Partial Public Class Player
     End Sub
     ''' <summary>
     ''' Deletes the selected file from disk after a Yes/No confirmation, then applies the same
-    ''' lastindex adjustment as RemoveFromListToolStripMenuItem_Click. Requires a selected row.
+    ''' lastindex adjustment as RemoveFromListToolStripMenuItem_Click. Does nothing without a
+    ''' selected row.
     ''' </summary>
     Private Sub RemoveFromComputerToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RemoveFromComputerToolStripMenuItem.Click
         '------------------------------------------------------------------Sub RemoveFromComputerToolStripMenuItem_Click
+        If ListView1.SelectedIndices.Count = 0 Then Exit Sub
         Dim removeindex As Integer = ListView1.SelectedIndices.Item(0) 'gets the files index from the listview item
         Dim index As Integer
         ' Column 4 holds the file path; the sort handlers use the same column to find the playing
@@ -128,6 +131,7 @@ Partial Public Class Player
     End Sub
     Private Sub ArtistToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ArtistToolStripMenuItem.Click
         '------------------------------------------------------------------Sub ArtistToolStripMenuItem_Click
+        If ListView1.Items.Count = 0 Then Exit Sub ' an empty list has nothing to sort
         ListView1.Items.Item(lastindex).ForeColor = ListView1.ForeColor 'resets colors and crap
         Dim curfile As String = ListView1.Items.Item(lastindex).SubItems.Item(4).Text ' gets the path for the file playing
         Dim selCol As Integer = 3 'sets column to be sorted by to 3
@@ -186,6 +190,7 @@ Partial Public Class Player
     ''' </summary>
     Private Sub TitleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TitleToolStripMenuItem.Click
         '------------------------------------------------------------------Sub TitleToolStripMenuItem_Click
+        If ListView1.Items.Count = 0 Then Exit Sub
         ListView1.Items.Item(lastindex).ForeColor = ListView1.ForeColor 'resets colors and crap
         Dim curfile As String = ListView1.Items.Item(lastindex).SubItems.Item(4).Text ' gets the path for the file playing
         Dim selCol As Integer = 2 'sets column to be sorted by to 2
@@ -511,7 +516,7 @@ Partial Public Class Player
             ' Turning shuffle off re-sorts by title through the menu handler, which flips
             ' direction when Title is already the ascending sort column.
             TitleToolStripMenuItem_Click(sender, e) ' Calls The TitleToolStripMenuItem_Click() Sub
-            PlayFile(0)  'Calls PlayFile() With The First Files Index
+            If ListView1.Items.Count > 0 Then PlayFile(0)  'Calls PlayFile() With The First Files Index
         Else 'If Shuffle Is Not True
             shuffle = True ' Sets Shuffle To True
             My.Settings.shuffle = True ' Saves The Shuffle Option
@@ -519,7 +524,7 @@ Partial Public Class Player
             ' shuffleSong runs before PlayFile(0) so playback starts at the first row of the
             ' shuffled order; both branches restart at row 0 of the new order.
             shuffleSong() 'Calls shuffleSong() Sub
-            PlayFile(0) 'Calls PlayFile() With The First Files Index
+            If ListView1.Items.Count > 0 Then PlayFile(0) 'Calls PlayFile() With The First Files Index
         End If
         My.Settings.Save()
     End Sub

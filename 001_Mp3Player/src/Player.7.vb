@@ -43,8 +43,8 @@ Partial Public Class Player
             End If
 
 
-            ' newpos only changes while the left button is held. MouseUp seeks to whatever value
-            ' was stored last.
+            ' newpos only changes while the left button is held. Its release seeks to whatever
+            ' value was stored last.
             newpos.sec = percent
         End If
     End Sub
@@ -52,6 +52,8 @@ Partial Public Class Player
 
     Private Sub ProgressBar1_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseUp
         Dim lbl_status As New libZPlay.TStreamStatus
+        ' newpos is set only by the left button, so only its release seeks there.
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
 
         ' The status is read before seeking, so the pause state from before the seek is known.
         player.GetStatus(lbl_status)
