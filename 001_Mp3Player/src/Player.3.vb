@@ -117,9 +117,8 @@ Partial Public Class Player
         For Each fle In myFiles
             ' Comparing to Nothing in VB also skips empty strings.
             If fle <> Nothing Then
-                ' The extension must be all lowercase or all uppercase. A mixed-case name such as
-                ' ".Mp3" is not accepted.
-                If fle.EndsWith(".mp3") Or fle.EndsWith(".aac") Or fle.EndsWith(".MP3") Or fle.EndsWith(".AAC") Then
+                ' The extension is matched in any letter case, so ".Mp3" is accepted too.
+                If fle.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Or fle.EndsWith(".aac", StringComparison.OrdinalIgnoreCase) Then
                     isaudio = True
                 End If
             End If
@@ -130,7 +129,7 @@ Partial Public Class Player
             For Each fle In myFiles
                 If fle <> Nothing Then
 
-                    If fle.EndsWith(".mp3") Or fle.EndsWith(".aac") Or fle.EndsWith(".MP3") Or fle.EndsWith(".AAC") Then
+                    If fle.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Or fle.EndsWith(".aac", StringComparison.OrdinalIgnoreCase) Then
                         addFile(fle)
                     End If
 

@@ -296,9 +296,9 @@ Partial Public Class Player
         Dim itemIsDragged As Boolean = False
         Try
             For Each item In data
-                ' Only names ending in lowercase ".mp3" are accepted from a drop. Command-line and
-                ' message input also accept ".aac" and the uppercase forms.
-                If item.EndsWith(".mp3") Then
+                ' Only names ending in ".mp3", in any letter case, are accepted from a drop on the
+                ' list. The window, the command line and messages also accept ".aac".
+                If item.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Then
                     itemIsDragged = True
                 End If
             Next
@@ -307,7 +307,7 @@ Partial Public Class Player
         If itemIsDragged Then
             Try
                 For Each item In data
-                    If item.EndsWith(".mp3") Then
+                    If item.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Then
                         addFile(item)
                     End If
                 Next
@@ -557,9 +557,11 @@ Partial Public Class Player
                 Next
                 ResetColumn()
                 ' After new files arrive, playback always restarts from the first entry.
-                If playing Then picStop_Click(Nothing, Nothing)
-                lastindex = 0
-                PicPlay_Click(Nothing, Nothing)
+                If fileAdded Then
+                    If playing Then picStop_Click(Nothing, Nothing)
+                    lastindex = 0
+                    PicPlay_Click(Nothing, Nothing)
+                End If
         End Select
     End Sub
 #End Region

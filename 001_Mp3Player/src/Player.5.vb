@@ -78,6 +78,9 @@ Partial Public Class Player
         Me.ShowIcon = False
         Me.Icon = Drawing.Icon.FromHandle(icohandle)
         Me.ShowIcon = True
+        ' The window now uses the new handle, so the one made for the last track is released.
+        DestroyIcon(coverIcon)
+        coverIcon = icohandle
         playiconchage = False
         cover32.Dispose()
         GC.Collect()
@@ -160,18 +163,25 @@ Partial Public Class Player
             artisttext = lblArtist.Text
         End If
 
+        ' The picture, pen, brush and font of the last drawing are released as each is replaced.
+        If PicTitle.Image IsNot Nothing Then PicTitle.Image.Dispose()
         PicTitle.Image = New Bitmap(292, 72)
         g = Graphics.FromImage(PicTitle.Image)
         gPath = New Drawing2D.GraphicsPath()
-        gPath.AddString(titletext, New FontFamily("Segoe UI"), 1, 22, New Point(0, 0), StringFormat.GenericDefault)
-        gPath.AddString(artisttext, New FontFamily("Segoe UI"), 1, 20, New Point(0, 34), StringFormat.GenericDefault)
+        Dim family As New FontFamily("Segoe UI")
+        Dim brush As New SolidBrush(displaytext)
+        gPath.AddString(titletext, family, 1, 22, New Point(0, 0), StringFormat.GenericDefault)
+        gPath.AddString(artisttext, family, 1, 20, New Point(0, 34), StringFormat.GenericDefault)
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         g.Clear(Color.FromArgb(&H1, 0, 0, 0)) '/same color
-        g.FillPath(New SolidBrush(displaytext), gPath)
+        g.FillPath(brush, gPath)
         g.DrawPath(ShadowPen, gPath)
 
         gPath.Dispose()
         g.Dispose()
+        family.Dispose()
+        brush.Dispose()
+        ShadowPen.Dispose()
         If lblTitle.Text.Length > 1 Then
             If lblArtist.Text.Length > 1 Then
                 ToolTip1.SetToolTip(Me.PicTitle, "TITLE: " & lblTitle.Text & vbCrLf & "ARTIST: " & lblArtist.Text)
@@ -218,18 +228,26 @@ Partial Public Class Player
             lblTime.Text = lblTime.Text & " - " & Format(TotalTimeHMS.minute, "00") & ":" & Format(TotalTimeHMS.second, "00") & " (" & totalBitrate & ")"
         End If
 
+        ' draw_Time draws every second, so the last picture, pen, brush and font are released as
+        ' each is replaced.
+        If PicTime.Image IsNot Nothing Then PicTime.Image.Dispose()
         PicTime.Image = New Bitmap(PicTime.Width, PicTime.Height)
         g = Graphics.FromImage(PicTime.Image)
         Dim gPath As New System.Drawing.Drawing2D.GraphicsPath
-        gPath.AddString(lblTime.Text, New FontFamily("Segoe UI"), 1, 20, New Point(0, 0), StringFormat.GenericDefault)
+        Dim family As New FontFamily("Segoe UI")
+        Dim brush As New SolidBrush(displaytext)
+        gPath.AddString(lblTime.Text, family, 1, 20, New Point(0, 0), StringFormat.GenericDefault)
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         g.Clear(Color.FromArgb(&H1, 0, 0, 0)) '/same color
-        g.FillPath(New SolidBrush(displaytext), gPath)
+        g.FillPath(brush, gPath)
         g.DrawPath(ShadowPen, gPath)
         ' From here on, errors while disposing are skipped. Lines above this one are not covered.
         On Error Resume Next
         gPath.Dispose()
         g.Dispose()
+        family.Dispose()
+        brush.Dispose()
+        ShadowPen.Dispose()
         GC.Collect()
     End Sub
 
@@ -364,6 +382,7 @@ Partial Public Class Player
                         While (sr.Peek() > -1)
                             ss &= sr.ReadLine()
                         End While
+                        sr.Close() ' also closes fs, so update.txt is not left locked
                         ' The lines of the file are joined with no separator and split at the
                         ' first "|" into version and link. A file with no "|" makes Substring
                         ' throw, and the empty Catch hides that.

@@ -13,13 +13,15 @@ Partial Public Class Player
 
     ''' <summary>
     ''' Restores the default sorter and the plain header text, since a sort leaves a "&gt; " or
-    ''' "&lt; " prefix on the sorted column. Lastitem and lastindex go back to 0.
+    ''' "&lt; " prefix on the sorted column, and no column counts as sorted. Lastitem and lastindex
+    ''' go back to 0.
     ''' </summary>
     Sub ListClear() '---------------------------------------------------------Sub ListClear
         ListView1.Items.Clear()
         ListView1.ListViewItemSorter = defaultlist
         ListView1.Columns.Item(3).Text = "Artist"
         ListView1.Columns.Item(2).Text = "Title"
+        T_SortingColumn = Nothing
         Lastitem = 0
         lastindex = 0
     End Sub
@@ -675,6 +677,8 @@ Partial Public Class Player
         Dim pos As Integer = e.X - PicVol.Width / 2 'Gets New Posistion For PicVol.Left
         If pos > 84 Then ' Check If pos Is Greater Than 84
             pos = 84 ' Sets pos To 84
+        ElseIf pos < 0 Then ' Checks If pos Is Less Than 0
+            pos = 0 ' Sets pos To 0
         End If
         PicVol.Left = pos 'Sets PicVol PictureBox To pos
         voldisplay.Width = PicVol.Left - voldisplay.Left 'Sets The Volume Display

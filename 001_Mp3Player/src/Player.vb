@@ -106,6 +106,10 @@ Partial Public Class Player
     Integer, ByVal lParam As Integer) As Integer
     End Function
 
+    <DllImport("user32")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     <DllImport("dwmapi.dll", EntryPoint:="DwmGetColorizationColor")> _
     Private Shared Sub DwmGetColorizationColor( _
                     ByRef ColorizationColor As UInt32, _
@@ -148,6 +152,7 @@ Partial Public Class Player
     Dim player1 As libZPlay.ZPlay
 
     Dim newpos As New TStreamTime
+    Dim coverIcon As IntPtr ' the window icon made from the playing track's cover
     Dim filepath As String
     Dim artist_name As String
     Dim title_name As String

@@ -13,6 +13,9 @@ int SetWindowTheme(void *hwnd, void *subAppName, void *subIdList) { return 0; }
 /* user32: no other window receives the message */
 intptr_t SendMessageA(int hwnd, int msg, int wparam, int lparam) { return 0; }
 
+/* user32: Mono's Bitmap.GetHicon makes no Windows icon, so there is none to destroy */
+int DestroyIcon(void *icon) { return 0; }
+
 /* user32: no foreground window, no window at a point */
 int GetForegroundWindow(void) { return 0; }
 int WindowFromPoint(int x, int y) { return 0; }
