@@ -44,6 +44,10 @@ Public Class WidgetTests
                        Assert.True(w.PictureBox1.Image.Width <= w.Label1.Width)
                        ' An artist of one character clears the artist line.
                        Assert.Null(w.PictureBox2.Image)
+                       ' An empty title after it leaves the title line empty.
+                       Registry.SetValue(RegKey, "Title", "")
+                       CallMember(w, "Timer1_Tick", w, EventArgs.Empty)
+                       Assert.Equal("", w.Label1.Text)
                    End Sub)
     End Sub
 

@@ -86,31 +86,37 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
         Dim smerindex As SizeF = gg.MeasureString(Label1.Text, Label1.Font)
         Dim scaled As Boolean = False
         ' Label1 is hidden and used only for measuring. One character is dropped at a time until
-        ' the text fits its 254-pixel width.
+        ' the text with the ellipsis it then gets fits its 254-pixel width.
         While label1.width < smerindex.Width
             label1.Text = Label1.Text.Substring(0, Label1.Text.Length - 1)
-            smerindex = gg.MeasureString(Label1.Text, Label1.Font)
+            smerindex = gg.MeasureString(Label1.Text & "...", Label1.Font)
             scaled = True
         End While
+        gg.Dispose()
         width = CInt(smerindex.Width)
         ' The ellipsis goes only into the drawn string; the label keeps the trimmed text.
         If scaled = True Then readtitle = Label1.Text + "..."
         Dim blackPen As Pen = New Pen(Color.Black, 1)
         blackPen.Color = Color.FromArgb(180, 0, 0, 0)
         ' The bitmap is as wide as the text, so CenterImage centres it in the 254-pixel
-        ' PictureBox.
-        PictureBox1.Image = New Bitmap(width, PictureBox1.Height)
+        ' PictureBox; an empty title, which measures 0, gets one pixel. The last title's bitmap is
+        ' released.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+        PictureBox1.Image = New Bitmap(Math.Max(width, 1), PictureBox1.Height)
         Dim g As Graphics = Graphics.FromImage(PictureBox1.Image)
         Dim p2 As GraphicsPath = New GraphicsPath
+        Dim family As New FontFamily("Segoe UI")
         ' Size 18 matches Label1's 18-pixel font, so the path is as wide as the text that was
         ' measured. The translucent black outline keeps the white fill readable on glass.
-        p2.AddString(readtitle, New FontFamily("Segoe UI"), 0, 18.0, New Point(0, 0), StringFormat.GenericTypographic)
+        p2.AddString(readtitle, family, 0, 18.0, New Point(0, 0), StringFormat.GenericTypographic)
         g.SmoothingMode = SmoothingMode.AntiAlias
         g.Clear(Color.FromArgb(1, 0, 0, 0))
         g.DrawPath(blackPen, p2)
-        g.FillPath(New SolidBrush(Color.White), p2)
+        g.FillPath(Brushes.White, p2)
         p2.Dispose()
         g.Dispose()
+        family.Dispose()
+        blackPen.Dispose()
         ' Artist and cover are refreshed only when the title changes, because an unchanged title
         ' exits above.
         draw_artist()
@@ -119,7 +125,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             ' Any failure reading the cover path or image is swallowed, and the previous cover
             ' stays.
             Dim covertiti As String = My.Computer.Registry.GetValue(reg, "Cover", "")
-            Dim fs As New FileStream(covertiti, FileMode.Open)
+            Dim fs As New MemoryStream(File.ReadAllBytes(covertiti))
             Dim vImage As Image
             vImage = Image.FromStream(fs)
 
@@ -139,6 +145,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
         Dim readartist As String = My.Computer.Registry.GetValue(reg, "Artist", "")
         If artist = readartist Then Exit Sub
         artist = readartist
+        If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose() ' replaced below
         ' An artist of zero or one character clears the artist line.
         If readartist.Length > 1 Then
             readartist = readartist.ToLower
@@ -151,9 +158,10 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             Dim scaled As Boolean = False
             While Label2.width < smerindex.Width
                 Label2.Text = Label2.Text.Substring(0, Label2.Text.Length - 1)
-                smerindex = gg.MeasureString(Label2.Text, Label2.Font)
+                smerindex = gg.MeasureString(Label2.Text & "...", Label2.Font)
                 scaled = True
             End While
+            gg.Dispose()
             width = CInt(smerindex.Width)
             If scaled = True Then readartist = Label2.Text + "..."
             Dim blackPen As Pen = New Pen(Color.Black, 1)
@@ -161,13 +169,16 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             PictureBox2.Image = New Bitmap(width, PictureBox2.Height)
             Dim g As Graphics = Graphics.FromImage(PictureBox2.Image)
             Dim p2 As GraphicsPath = New GraphicsPath
-            p2.AddString(readartist, New FontFamily("Segoe UI"), 0, 16.0, New Point(0, 0), StringFormat.GenericTypographic)
+            Dim family As New FontFamily("Segoe UI")
+            p2.AddString(readartist, family, 0, 16.0, New Point(0, 0), StringFormat.GenericTypographic)
             g.SmoothingMode = SmoothingMode.AntiAlias
             g.Clear(Color.FromArgb(1, 0, 0, 0))
             g.DrawPath(blackPen, p2)
-            g.FillPath(New SolidBrush(Color.White), p2)
+            g.FillPath(Brushes.White, p2)
             p2.Dispose()
             g.Dispose()
+            family.Dispose()
+            blackPen.Dispose()
         Else
             PictureBox2.Image = Nothing
         End If
@@ -339,7 +350,7 @@ Friend Shared Function GetWindowTextLength(ByVal hwnd As Integer) As Integer
         Dim vrhu As String = ""
         ' These are the texts of the windows at the top-right and top-left corners of the primary
         ' screen. Either being "FolderView" keeps the form topmost.
-        Dim zgoraj As Integer = WindowFromPoint(Screen.PrimaryScreen.Bounds.Width, 0)
+        Dim zgoraj As Integer = WindowFromPoint(Screen.PrimaryScreen.Bounds.Width - 1, 0)
         spodni = WindowText(zgoraj)
         Dim spodaj As Integer = WindowFromPoint(0, 0)
         vrhu = WindowText(spodaj)
