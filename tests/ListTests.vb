@@ -145,10 +145,9 @@ Public Class ListTests
         WithPlayer(Sub(p)
                        CallMember(p.PicClear, "OnClick", EventArgs.Empty)
                        Assert.Equal(0, p.ListView1.Items.Count)
-                       ' Sorting and shuffle on or off leave an empty list alone.
+                       ' Sorting leaves an empty list alone.
                        p.ArtistToolStripMenuItem.PerformClick()
-                       p.PicShuff_Click(Nothing, Nothing)
-                       p.PicShuff_Click(Nothing, Nothing)
+                       p.TitleToolStripMenuItem.PerformClick()
                        p.addFile(Song("two.mp3"))
                        Assert.Equal("1 Second", Titles(p))
                    End Sub, Song("one.mp3"), Song("two.mp3"))

@@ -518,7 +518,7 @@ Partial Public Class Player
             ' Turning shuffle off re-sorts by title through the menu handler, which flips
             ' direction when Title is already the ascending sort column.
             TitleToolStripMenuItem_Click(sender, e) ' Calls The TitleToolStripMenuItem_Click() Sub
-            If ListView1.Items.Count > 0 Then PlayFile(0)  'Calls PlayFile() With The First Files Index
+            PlayFile(0)  'Calls PlayFile() With The First Files Index
         Else 'If Shuffle Is Not True
             shuffle = True ' Sets Shuffle To True
             My.Settings.shuffle = True ' Saves The Shuffle Option
@@ -526,7 +526,7 @@ Partial Public Class Player
             ' shuffleSong runs before PlayFile(0) so playback starts at the first row of the
             ' shuffled order; both branches restart at row 0 of the new order.
             shuffleSong() 'Calls shuffleSong() Sub
-            If ListView1.Items.Count > 0 Then PlayFile(0) 'Calls PlayFile() With The First Files Index
+            PlayFile(0) 'Calls PlayFile() With The First Files Index
         End If
         My.Settings.Save()
     End Sub
