@@ -18,7 +18,7 @@ Partial Public Class Player
     ''' </summary>
     Sub ListClear() '---------------------------------------------------------Sub ListClear
         ListView1.Items.Clear()
-        ListView1.ListViewItemSorter = defaultlist
+        ListView1.ListViewItemSorter = defaultSorter
         ListView1.Columns.Item(3).Text = "Artist"
         ListView1.Columns.Item(2).Text = "Title"
         T_SortingColumn = Nothing
@@ -361,7 +361,7 @@ Partial Public Class Player
         '------------------------------------------------------------------Sub picStop_Click
         player.StopPlayback() ' Stops Playback
         player.Close() ' Closes Streams
-        player1.Close() ' closes the decoy stream
+        tagReader.Close() ' closes the decoy stream
         draw_Time.Enabled = False ' Stops Draw Timer From Drawing Time
         lblTime.Text = "00:00" ' Sets Time Display To 00:00
         ProgressBar1.Value = 0 ' Sets Progressbar To 0
@@ -659,7 +659,7 @@ Partial Public Class Player
     End Sub
     Private Sub voldisplay_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles voldisplay.MouseDown
         '------------------------------------------------------------------Sub voldisplay_MouseDown
-        x = e.X 'Sets X Variable
+        grabX = e.X 'Sets grabX
         PicVol.Image = My.Resources.vol_nob_off ' Makes PicVol PictureBox To Pressed Look
         Dim pos As Integer = e.X - PicVol.Width / 2 'Gets New Position For PicVol.Left
         If pos < 0 Then ' Checks If New Posistion Is Less Than 0
@@ -672,7 +672,7 @@ Partial Public Class Player
 
     Private Sub Panel2_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel2.MouseDown
         '------------------------------------------------------------------Sub Panel2_MouseDown
-        x = e.X 'Sets X Variable
+        grabX = e.X 'Sets grabX
         PicVol.Image = My.Resources.vol_nob_off ' Makes PicVol PictureBox To Pressed Look
         Dim pos As Integer = e.X - PicVol.Width / 2 'Gets New Posistion For PicVol.Left
         If pos > 84 Then ' Check If pos Is Greater Than 84
@@ -687,11 +687,11 @@ Partial Public Class Player
     Private Sub PicVol_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PicVol.MouseMove
         '------------------------------------------------------------------Sub PicVol_MouseMove
         If e.Button.Equals(Windows.Forms.MouseButtons.Left) = True Then ' Checks If The Left Mouse Button Is Down
-            ' Dragging the knob moves it by the cursor's travel since the press. x is the grab
+            ' Dragging the knob moves it by the cursor's travel since the press. grabX is the grab
             ' point inside the knob, and e.X is relative to the knob, which moves with it.
-            ' Example: grabbed at x = 5 with the cursor now at e.X = 9, the knob moves 4 pixels
+            ' Example: grabbed at grabX = 5 with the cursor now at e.X = 9, the knob moves 4 pixels
             ' right.
-            Dim pos As Integer = PicVol.Left + e.X - x ' Gets The New Posistion For PicVol.Left
+            Dim pos As Integer = PicVol.Left + e.X - grabX ' Gets The New Posistion For PicVol.Left
             If pos > 84 Then ' Checks If The New Posistion Is Greater Then 84
                 pos = 84 'Sets New Posistion To 84
             Else
@@ -723,9 +723,9 @@ Partial Public Class Player
     Private Sub PicVol_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PicVol.MouseDown
         '------------------------------------------------------------------Sub PicVol_MouseDown
         PicVol.Image = My.Resources.vol_nob_off ' Makes PicVol PictureBox To Pressed Look
-        ' x records where inside the knob it was grabbed; PicVol_MouseMove measures the drag from
+        ' grabX records where inside the knob it was grabbed; PicVol_MouseMove measures the drag from
         ' it.
-        x = e.X 'Sets X Variable
+        grabX = e.X 'Sets grabX
     End Sub
     Private Sub PicVol_MouseEnter(sender As System.Object, e As System.EventArgs) Handles PicVol.MouseEnter
         '------------------------------------------------------------------Sub PicVol_MouseEnter

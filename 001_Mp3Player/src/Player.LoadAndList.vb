@@ -126,7 +126,7 @@ Partial Public Class Player
 #End Region
 
 #Region "Closing"
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Player_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Any failing file or registry step is skipped so closing is never blocked. Settings and
         ' the equalizer are saved before the registry is reset to its idle values.
         On Error Resume Next
@@ -152,16 +152,16 @@ Partial Public Class Player
 #End Region
 
 #Region "Load MP3 or List if Program Opened With MP3"
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Player_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         player = New ZPlay
-        player1 = New ZPlay
+        tagReader = New ZPlay
 
         Text = "AGMP"
 
-        ' PrevInstance2 matches any window whose title ends with "Glass Player". This form is
+        ' PrevInstanceWindow matches any window whose title ends with "Glass Player". This form is
         ' still titled "AGMP" at this point, so it never finds itself; the title must not change
         ' to "Glass Player" until after this check.
-        If PrevInstance2() > 0 Then
+        If PrevInstanceWindow() > 0 Then
             Dim CommandLineString As String
             For i As Integer = 0 To CommandLineArgs.Count - 1
                 If i = 0 Then
@@ -174,8 +174,8 @@ Partial Public Class Player
             ' An empty string goes first, and SB_StringOK ignores it. The arguments follow as one
             ' "|"-joined string, which the receiver splits on "|" again; End then quits this copy
             ' before any window setup.
-            Sendsms.sendtxt(PrevInstance2(), "")
-            Sendsms.sendtxt(PrevInstance2(), CommandLineString)
+            Sendsms.sendtxt(PrevInstanceWindow(), "")
+            Sendsms.sendtxt(PrevInstanceWindow(), CommandLineString)
             End
         End If
 
@@ -187,7 +187,7 @@ Partial Public Class Player
             AplicationFolder = ApplicationPath.Substring(0, intPos) + "\"
         End If
 
-        ' From here on, later copies will find this window through PrevInstance2.
+        ' From here on, later copies will find this window through PrevInstanceWindow.
         Text = "Glass Player"
         Me.Height = 240
         SetWindowTheme(ListView1.Handle, "explorer", Nothing)
@@ -281,7 +281,7 @@ Partial Public Class Player
 #End Region
 
 #Region "Statusbar Always Visable"
-    Private Sub Form1_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Move
+    Private Sub Player_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Move
         If loadend Then My.Settings.MainFormLocation = Location
     End Sub
 #End Region
@@ -372,7 +372,7 @@ Partial Public Class Player
         End If
     End Sub
     Private Sub ListView1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragEnter
-        ListView1.ListViewItemSorter = defaultlist
+        ListView1.ListViewItemSorter = defaultSorter
         ' Clears the playing highlight for the duration of a drag; DragDrop puts it back on the
         ' item's new position.
         If ListView1.Items.Count > 0 Then ListView1.Items(lastindex).ForeColor = ListView1.ForeColor
@@ -431,16 +431,16 @@ Partial Public Class Player
         If File.Exists(path) Then
             ' Lastitem must equal Items.Count, because the new item is reached as Items(Lastitem).
             ' Every removal or clear has to adjust it to match.
-            ListView1.ListViewItemSorter = defaultlist
+            ListView1.ListViewItemSorter = defaultSorter
             ListView1.Items.Add(CStr(Lastitem))
             ListView1.Items(Lastitem).SubItems.Add(CStr(Lastitem + 1))
-            ' The separate player1 instance reads tags and length, so adding files does not
+            ' The separate tagReader instance reads tags and length, so adding files does not
             ' disturb the track playing on player.
-            player1.OpenFile(path, TStreamFormat.sfAutodetect)
+            tagReader.OpenFile(path, TStreamFormat.sfAutodetect)
             Dim id3Info As New TID3InfoEx()
             Dim title As String = ""
             Dim artist As String = ""
-            If player1.LoadID3Ex(id3Info, True) Then
+            If tagReader.LoadID3Ex(id3Info, True) Then
                 title = id3Info.Title
                 artist = id3Info.Artist
             End If
@@ -448,7 +448,7 @@ Partial Public Class Player
             If title.Length > 0 Then title = title.Trim()
             If title = "" Then title = System.IO.Path.GetFileNameWithoutExtension(path)
             Dim streamInfo As New TStreamInfo()
-            player1.GetStreamInfo(streamInfo)
+            tagReader.GetStreamInfo(streamInfo)
             ' For a track titled "Song" by "Band" lasting 3:07, column 2 gets "Song - Band
             ' (03:07)" and column 3 gets "Band - Song (03:07)". Column 4 always holds the full
             ' path.
@@ -504,7 +504,7 @@ Partial Public Class Player
         Return instanceCount
     End Function
 
-    Private Function PrevInstance2() As Object
+    Private Function PrevInstanceWindow() As Object
         Dim windowHandle As Integer
         For Each runningProcess As Process In Process.GetProcesses()
             If runningProcess.MainWindowTitle.EndsWith("Glass Player") Then windowHandle = CInt(runningProcess.MainWindowHandle)
@@ -514,10 +514,10 @@ Partial Public Class Player
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         Select Case m.Msg
-            ' Message 1024 (WM_USER) carries data from another copy and goes to BS.c. Every other
+            ' Message 1024 (WM_USER) carries data from another copy and goes to BS.AddCharacter. Every other
             ' message goes to the base handler.
             Case 1024
-                BS.c(m.LParam)
+                BS.AddCharacter(m.LParam)
             Case Else
                 MyBase.WndProc(m)
         End Select

@@ -106,7 +106,7 @@ Partial Public Class Player
 
         GC.Collect()
     End Sub
-    Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub Player_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
 
 
         Dim myFiles() As String
@@ -147,7 +147,7 @@ Partial Public Class Player
 
     End Sub
 
-    Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
+    Private Sub Player_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         ' Only file drops get the Copy effect. Any other data is refused, so DragDrop is not
         ' raised for it.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then

@@ -85,7 +85,7 @@ Partial Public Class Player
 
     End Sub
 
-    Private Sub PictureBox2_Click(sender As Object, e As System.EventArgs) Handles aboutPicPlay.Click
+    Private Sub aboutPicPlay_Click(sender As Object, e As System.EventArgs) Handles aboutPicPlay.Click
         Panel_about.Visible = False
         ' Above 240 pixels high the lower area is visible. The glass then depends on whether the
         ' equalizer or the playlist tab is active.
@@ -133,22 +133,22 @@ Partial Public Class Player
         End Try
         ' After the site opens, the about panel is closed through the same handler as its play
         ' button.
-        PictureBox2_Click(sender, e)
+        aboutPicPlay_Click(sender, e)
     End Sub
 
-    Private Sub aboutPicPlay_MouseDown1(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles aboutPicPlay.MouseDown
+    Private Sub aboutPicPlay_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles aboutPicPlay.MouseDown
         aboutPicPlay.Image = My.Resources.play_off
     End Sub
 
-    Private Sub aboutPicPlay_MouseEnter1(sender As Object, e As System.EventArgs) Handles aboutPicPlay.MouseEnter
+    Private Sub aboutPicPlay_MouseEnter(sender As Object, e As System.EventArgs) Handles aboutPicPlay.MouseEnter
         aboutPicPlay.Image = My.Resources.play_on
     End Sub
 
-    Private Sub aboutPicPlay_MouseLeave1(sender As Object, e As System.EventArgs) Handles aboutPicPlay.MouseLeave
+    Private Sub aboutPicPlay_MouseLeave(sender As Object, e As System.EventArgs) Handles aboutPicPlay.MouseLeave
         aboutPicPlay.Image = My.Resources.play_off
     End Sub
 
-    Private Sub aboutPicPlay_MouseUp1(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles aboutPicPlay.MouseUp
+    Private Sub aboutPicPlay_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles aboutPicPlay.MouseUp
         aboutPicPlay.Image = My.Resources.play_off
     End Sub
 
@@ -287,7 +287,7 @@ Partial Public Class Player
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As System.EventArgs) Handles eqToolStrip.Click
+    Private Sub eqToolStrip_Click(sender As Object, e As System.EventArgs) Handles eqToolStrip.Click
         eqToolStrip.Checked = True
         playlistToolStrip.Checked = False
         Panel_Eq.Visible = True
@@ -301,7 +301,7 @@ Partial Public Class Player
         Me.BackColor = Color.Black
     End Sub
 
-    Private Sub ToolStripButton2_Click(sender As Object, e As System.EventArgs) Handles playlistToolStrip.Click
+    Private Sub playlistToolStrip_Click(sender As Object, e As System.EventArgs) Handles playlistToolStrip.Click
         eqToolStrip.Checked = False
         playlistToolStrip.Checked = True
         Panel_Eq.Visible = False

@@ -96,17 +96,17 @@ Partial Public Class Player
         Dim k As Integer
         Dim li As String
         If ListView1.Items.Count > 0 Then
-            ArrayList.Clear()
+            shuffleNumbers.Clear()
             For m As Integer = 0 To ListView1.Items.Count - 1
-                ArrayList.Add(m)
+                shuffleNumbers.Add(m)
             Next
 
             ' Each row takes one random number from the remaining pool, and that number is then
             ' removed. So column 0 ends up holding every number from 0 to Count-1 exactly once.
             For i As Integer = 0 To ListView1.Items.Count - 1
-                n = rnd.Next(0, ArrayList.Count)
-                ListView1.Items(i).SubItems(0).Text = ArrayList(n)
-                ArrayList.RemoveAt(n)
+                n = rnd.Next(0, shuffleNumbers.Count)
+                ListView1.Items(i).SubItems(0).Text = shuffleNumbers(n)
+                shuffleNumbers.RemoveAt(n)
             Next
 
             ListView1.Items(lastindex).ForeColor = Me.ListView1.ForeColor
@@ -492,45 +492,45 @@ Partial Public Class Player
             ' Counts timer ticks with the cursor at the top-left screen corner. The count reaches
             ' 9 on the ninth tick, and the tenth tick pauses playback. After that, the count stays
             ' at 9 while the cursor stays in the corner.
-            Select Case mutex
+            Select Case cornerTicks
                 Case 9
                     If playing = False Then Exit Select
                     If pause = False Then
                         PicPlay_Click(Nothing, Nothing)
-                        mutemouse = True
+                        cornerPaused = True
                     End If
                 Case 8
-                    mutex = 9
+                    cornerTicks = 9
                 Case 7
-                    mutex = 8
+                    cornerTicks = 8
                 Case 6
-                    mutex = 7
+                    cornerTicks = 7
                 Case 5
-                    mutex = 6
+                    cornerTicks = 6
                 Case 4
-                    mutex = 5
+                    cornerTicks = 5
                 Case 3
-                    mutex = 4
+                    cornerTicks = 4
                 Case 2
-                    mutex = 3
+                    cornerTicks = 3
                 Case 1
-                    mutex = 2
+                    cornerTicks = 2
                 Case 0
-                    mutex = 1
+                    cornerTicks = 1
             End Select
         Else
-            ' Playback resumes only if mutemouse shows that this timer caused the pause, so a
+            ' Playback resumes only if cornerPaused shows that this timer caused the pause, so a
             ' pause made by the user is left alone. If the cursor leaves before the count reaches
             ' 9, the partial count is kept and not reset to 0.
-            If mutex = 9 Then
+            If cornerTicks = 9 Then
                 If playing = False Then
                 Else
-                    If pause = True And mutemouse = True Then
+                    If pause = True And cornerPaused = True Then
                         PicPlay_Click(Nothing, Nothing)
-                        mutemouse = False
+                        cornerPaused = False
                     End If
                 End If
-                mutex = 0
+                cornerTicks = 0
             End If
         End If
 

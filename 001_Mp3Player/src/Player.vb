@@ -146,10 +146,10 @@ Partial Public Class Player
     ''' One shared instance for all random picks. Creating new Random objects in quick succession
     ''' can give them the same time-based seed and repeat sequences.
     ''' </summary>
-    Public b As New Random
+    Public randomGenerator As New Random
 
     Dim player As libZPlay.ZPlay
-    Dim player1 As libZPlay.ZPlay
+    Dim tagReader As libZPlay.ZPlay
 
     Dim newpos As New TStreamTime
     Dim coverIcon As IntPtr ' the window icon made from the playing track's cover
@@ -172,19 +172,19 @@ Partial Public Class Player
     Public shuffle As Boolean = False
     Public mini As Boolean = False
     Dim shuffleIndex As Integer
-    Dim ArrayList As New ArrayList()
+    Dim shuffleNumbers As New ArrayList()
 
     Public mute As Boolean = False
     Public soundlevel As Integer = 100
     Public stopinteger As Integer = 100
-    Dim mutex As Integer = 0
-    Dim mutemouse As Boolean = False
+    Dim cornerTicks As Integer = 0
+    Dim cornerPaused As Boolean = False
     Dim playingColor As Color = Color.DodgerBlue
     Dim displaytext As Color = Color.White
     Dim loadend As Boolean = False
     Dim loaded As Integer = 0
     Dim titleon As Boolean = True
-    Dim x As Integer = 0
+    Dim grabX As Integer = 0
     Public mousex, mousey As Integer
 
 
@@ -226,7 +226,7 @@ Partial Public Class Player
     Private tasknext As New ThumbnailToolBarButton(My.Resources.task_next, "Next")
     Private taskprev As New ThumbnailToolBarButton(My.Resources.task_prev, "Previous")
     Private taskstop As New ThumbnailToolBarButton(My.Resources.task_stop, "Stop")
-    Private defaultlist As ListViewComparer
+    Private defaultSorter As ListViewComparer
     Dim windowsTaskbar As TaskbarManager = TaskbarManager.Instance
     ''' <summary>
     ''' Declared WithEvents so handlers marked Handles BS bind to this instance. Replacing it moves
