@@ -40,13 +40,10 @@ Partial Public Class Player
             Select Case removeindex
                 Case Is = 0 'if the index is the first index
                     lastindex = removeindex
-                    Exit Select
                 Case Is = ListView1.Items.Count - 1 'if the index is the last index
                     lastindex = removeindex - 1
-                    Exit Select
                 Case Else 'if the index is any other index
                     lastindex = removeindex - 1
-                    Exit Select
             End Select
 
         Else
@@ -104,13 +101,10 @@ Partial Public Class Player
             Select Case removeindex
                 Case Is = 0
                     lastindex = removeindex
-                    Exit Select
                 Case Is = ListView1.Items.Count - 1
                     lastindex = removeindex - 1
-                    Exit Select
                 Case Else
                     lastindex = removeindex - 1
-                    Exit Select
             End Select
 
         Else
@@ -782,15 +776,12 @@ Partial Public Class Player
                     ' the themed progress bar draw the new value at once instead of animating toward it.
                     ProgressBar1.Value = Math.Min((e.X / ProgressBar1.Width) * (ProgressBar1.Maximum) + 1, ProgressBar1.Maximum)
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum)
-                    Exit Select
                 Case Is < 0 Or e.X = 0 'If Locaiton Is Less Than 0
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum)
-                    Exit Select
                 Case Is = ProgressBar1.Width ' If Locaiton Equals ProgessBar Size
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum)
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum) - 1
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum)
-                    Exit Select
             End Select
             Dim inf As New libZPlay.TStreamInfo ' Sets Stream Info
             player.GetStreamInfo(inf) ' Gets The CUrrent Stream Info

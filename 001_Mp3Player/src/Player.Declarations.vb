@@ -11,6 +11,4 @@ Partial Public Class Player
 
     Inherits System.Windows.Forms.Form
 
-    'DECLARATIONS
-
 End Class

@@ -26,9 +26,6 @@ Partial Public Class Player
     End Function
 #End Region
 
-#Region "Paramaeter Ko"
-#End Region
-
 #Region "Playlist Column Text Show"
     Sub ResetColumn()
         If titleon Then

@@ -357,67 +357,46 @@ Partial Public Class Player
             Select Case num
                 Case 0
                     Panel3.BackgroundImage = Nothing
-                    Exit Select
                 Case 1
                     Panel3.BackgroundImage = My.Resources._1_
-                    Exit Select
                 Case 2
                     Panel3.BackgroundImage = My.Resources._2_
-                    Exit Select
                 Case 3
                     Panel3.BackgroundImage = My.Resources._3_
-                    Exit Select
                 Case 4
                     Panel3.BackgroundImage = My.Resources._4_
-                    Exit Select
                 Case 5
                     Panel3.BackgroundImage = My.Resources._5_
-                    Exit Select
                 Case 6
                     Panel3.BackgroundImage = My.Resources._6_
-                    Exit Select
                 Case 7
                     Panel3.BackgroundImage = My.Resources._7_
-                    Exit Select
                 Case 8
                     Panel3.BackgroundImage = My.Resources._8_
-                    Exit Select
                 Case 9
                     Panel3.BackgroundImage = My.Resources._9_
-                    Exit Select
                 Case 10
                     Panel3.BackgroundImage = My.Resources._10_
-                    Exit Select
                 Case 11
                     Panel3.BackgroundImage = My.Resources._11_
-                    Exit Select
                 Case 12
                     Panel3.BackgroundImage = My.Resources._12_
-                    Exit Select
                 Case 13
                     Panel3.BackgroundImage = My.Resources._13_
-                    Exit Select
                 Case 14
                     Panel3.BackgroundImage = My.Resources._14_
-                    Exit Select
                 Case 15
                     Panel3.BackgroundImage = My.Resources._15_
-                    Exit Select
                 Case 16
                     Panel3.BackgroundImage = My.Resources._16_
-                    Exit Select
                 Case 17
                     Panel3.BackgroundImage = My.Resources._17_
-                    Exit Select
                 Case 18
                     Panel3.BackgroundImage = My.Resources._18_
-                    Exit Select
                 Case 19
                     Panel3.BackgroundImage = My.Resources._19_
-                    Exit Select
                 Case 20
                     Panel3.BackgroundImage = My.Resources._20_
-                    Exit Select
             End Select
             PicArtist.Top = PicTitle.Bottom
 
