@@ -622,13 +622,13 @@ Partial Public Class Player
     Private Sub voldisplay_Click(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles voldisplay.MouseClick
         '------------------------------------------------------------------Sub voldisplay_Click
         If mute = False Then ' Checks If Mute Is False Then
-            Dim newpos As Integer
+            Dim pos As Integer
             ' Subtracting half the knob width centres the knob on the cursor.
-            newpos = e.X - PicVol.Width / 2 ' gets the new posistion for the sound slider
-            If newpos < 0 Then ' Checks If New Posistin Is Less Then 0 Then
-                newpos = 0 'Sets New Posistion To 0
+            pos = e.X - PicVol.Width / 2 ' gets the new posistion for the sound slider
+            If pos < 0 Then ' Checks If New Posistin Is Less Then 0 Then
+                pos = 0 'Sets New Posistion To 0
             End If
-            PicVol.Left = newpos ' Sets The PicVol.Left To newpos
+            PicVol.Left = pos ' Sets The PicVol.Left To pos
             voldisplay.Width = PicVol.Left - voldisplay.Left ' Sets The Volume Display
             change_vol() 'Calls change_vol() Sub
         End If
@@ -754,23 +754,20 @@ Partial Public Class Player
 
     Private Sub ProgressBar1_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseClick
         '------------------------------------------------------------------Sub ProgressBar1_MouseClick
-        Dim newpos As New libZPlay.TStreamTime With {.sec = 0} 'Sets New locaiton For Song
+        Dim clickPosition As New libZPlay.TStreamTime With {.sec = 0} 'Sets New locaiton For Song
         Dim inf As New libZPlay.TStreamInfo 'Sets Stream Info
         player.GetStreamInfo(inf) 'Gets The Stream Info
         ' The seek target scales the click position by the track length. Example: a 200 pixel bar,
         ' a 240 second track and a click at x = 50 give 50 * 240 / 200 = 60 seconds.
-        newpos.sec = (e.X * inf.Length.sec) / DirectCast(sender, ProgressBar).Size.Width 'Gets The New Location Of Song
-        ' smFromBeginning makes newpos an absolute position, so repeated clicks never add up.
-        player.Seek(libZPlay.TTimeFormat.tfSecond, newpos, libZPlay.TSeekMethod.smFromBeginning) ' Sets The New Player Locacation
+        clickPosition.sec = (e.X * inf.Length.sec) / ProgressBar1.Width 'Gets The New Location Of Song
+        ' smFromBeginning makes clickPosition an absolute position, so repeated clicks never add up.
+        player.Seek(libZPlay.TTimeFormat.tfSecond, clickPosition, libZPlay.TSeekMethod.smFromBeginning) ' Sets The New Player Locacation
     End Sub
     Private Sub ProgressBar1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseDown
         '------------------------------------------------------------------Sub ProgressBar1_MouseDown
         If e.Button.Equals(Windows.Forms.MouseButtons.Left) Then ' Checks If Left Mouse Button Is Pressed
             Timer1.Enabled = False
-            Dim num1, num2 As Integer
-            num1 = (e.X / ProgressBar1.Width) * (ProgressBar1.Maximum) ' Gets The Location OF Mouse In %
-            num2 = e.X
-            Select Case num2
+            Select Case e.X
                 Case Is > 0 And e.X < ProgressBar1.Width 'If Locaiton Is More Than 0 And Less Than ProgressBar Size
                     ' Setting the value one step past the target (at most Maximum) and then back makes
                     ' the themed progress bar draw the new value at once instead of animating toward it.
@@ -785,10 +782,10 @@ Partial Public Class Player
             End Select
             Dim inf As New libZPlay.TStreamInfo ' Sets Stream Info
             player.GetStreamInfo(inf) ' Gets The CUrrent Stream Info
-            ' newpos here is the form-level field, not the local of the same name in
-            ' ProgressBar1_MouseClick, so pressing the bar only records the target second; the
-            ' Seek itself happens in the click handler.
-            newpos.sec = (e.X * inf.Length.sec) / DirectCast(sender, ProgressBar).Size.Width ' Gets The New Posistion Of Mouse
+            ' newpos is the form-level field, not ProgressBar1_MouseClick's clickPosition, so
+            ' pressing the bar only records the target second; the Seek itself happens in the
+            ' click handler.
+            newpos.sec = (e.X * inf.Length.sec) / ProgressBar1.Width ' Gets The New Posistion Of Mouse
         End If
     End Sub
 

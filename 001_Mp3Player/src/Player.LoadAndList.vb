@@ -55,19 +55,17 @@ Partial Public Class Player
 
         player.SetPlayerVolume(My.Settings.Volume, My.Settings.Volume)
         ' Volume 0–100 maps onto the 0–84 px slider range, for example 75 gives 63.
-        Dim tempsetval As Integer = CInt((My.Settings.Volume / 100) * 84)
-        PicVol.Left = tempsetval
+        PicVol.Left = (My.Settings.Volume / 100) * 84
         ' The filled bar stretches from its own left edge to the knob.
         voldisplay.Width = PicVol.Left - voldisplay.Left
         repeat = My.Settings.Repeat
         If repeat = True Then
             PicRep.Image = My.Resources.rep_on1
         End If
-        Dim loadplaycolor As String = My.Settings.PlaylistColor
 
         ' Only "white" and "black" are recognised; any other value leaves the designer colours and
         ' the previous playingColor.
-        Select Case loadplaycolor
+        Select Case My.Settings.PlaylistColor
             Case "white"
                 ListView1.BackColor = Color.FromArgb(255, 245, 245, 245)
                 ListView1.ForeColor = Color.Black
@@ -192,11 +190,11 @@ Partial Public Class Player
         If Not Directory.Exists(AplicationFolder) Then Directory.CreateDirectory(AplicationFolder)
 
 
-        For IntA As Integer = 0 To CommandLineArgs.Count - 1
+        For i As Integer = 0 To CommandLineArgs.Count - 1
             ' The extension check is case-sensitive apart from the all-lower and all-upper forms;
             ' for example ".Mp3" is ignored.
-            If CommandLineArgs(IntA).EndsWith(".mp3") Or CommandLineArgs(IntA).EndsWith(".aac") Or CommandLineArgs(IntA).EndsWith(".MP3") Or CommandLineArgs(IntA).EndsWith(".AAC") Then
-                addFile(CommandLineArgs(IntA))
+            If CommandLineArgs(i).EndsWith(".mp3") Or CommandLineArgs(i).EndsWith(".aac") Or CommandLineArgs(i).EndsWith(".MP3") Or CommandLineArgs(i).EndsWith(".AAC") Then
+                addFile(CommandLineArgs(i))
             End If
         Next
         Timer1.Enabled = True
@@ -209,11 +207,8 @@ Partial Public Class Player
         glassMargins.Top = -1
         glassMargins.Bottom = -1
 
-        'Get the window handle of this form
-        Dim ourHandle As IntPtr = Me.Handle
-
         'Extend the frame into the client area
-        Dim res As Integer = DwmExtendFrameIntoClientArea(ourHandle, glassMargins)
+        DwmExtendFrameIntoClientArea(Me.Handle, glassMargins)
 
         ' Black client areas show as glass once the frame is extended, so the back colour must
         ' stay black.
@@ -230,10 +225,10 @@ Partial Public Class Player
         If ListView1.Items.Count > 0 Then
             PlayFile(0)
         Else
-            Dim sAppData As String = AplicationFolder + "!Quicklist!.m3u"
+            Dim quickList As String = AplicationFolder + "!Quicklist!.m3u"
             'Read From playlist .*.m3u
-            If File.Exists(sAppData) Then
-                OpenList(sAppData)
+            If File.Exists(quickList) Then
+                OpenList(quickList)
             End If
         End If
         AddHandler taskplay.Click, AddressOf PicPlay_Click
@@ -268,8 +263,8 @@ Partial Public Class Player
         ' Until this is set, Move events (including the Location assignment above) do not
         ' overwrite the saved position.
         loadend = True
-        Dim t As Thread = New Thread(New ThreadStart(AddressOf UpdateMe))
-        t.Start()
+        Dim updateThread As Thread = New Thread(New ThreadStart(AddressOf UpdateMe))
+        updateThread.Start()
 
         TopMost = False
         LoadSetting()
@@ -311,19 +306,19 @@ Partial Public Class Player
             Catch ex As Exception
             End Try
         End If
-        Dim playcurrenttext As String = Nothing
+        Dim playingPath As String = Nothing
         ' The playing item is remembered by its path (column 4) so it can be found again after the
         ' reorder changes indices.
-        If ListView1.Items.Count > 0 Then playcurrenttext = ListView1.Items(lastindex).SubItems(4).Text
+        If ListView1.Items.Count > 0 Then playingPath = ListView1.Items(lastindex).SubItems(4).Text
 
-        Dim mylistitem As ListViewItem
+        Dim targetItem As ListViewItem
         Dim destinationIndex As Integer
         ' Retrieve the item that the items are being dropped onto.
         Dim targetPoint As Point = ListView1.PointToClient(New Point(e.X, e.Y))
-        mylistitem = ListView1.GetItemAt(targetPoint.X, targetPoint.Y)
+        targetItem = ListView1.GetItemAt(targetPoint.X, targetPoint.Y)
 
         Try
-            Dim _dragItemIndex As Integer = mylistitem.Index
+            Dim targetIndex As Integer = targetItem.Index
             ' A copy is taken first because SelectedItems changes as items are removed and
             ' reinserted below. VB sizes the array to Count + 1, leaving one unused slot.
             Dim selectedItems(ListView1.SelectedItems.Count) As ListViewItem
@@ -333,7 +328,7 @@ Partial Public Class Player
             For i = 0 To ListView1.SelectedItems.Count - 1
                 Dim selectedItem As ListViewItem = selectedItems(i)
 
-                destinationIndex = _dragItemIndex
+                destinationIndex = targetIndex
                 ' Dropping onto one of the dragged items themselves returns at once, with no move
                 ' made.
                 If destinationIndex = selectedItem.Index Then
@@ -345,7 +340,7 @@ Partial Public Class Player
                 If selectedItem.Index < destinationIndex Then
                     destinationIndex += 1
                 Else
-                    destinationIndex = _dragItemIndex + i
+                    destinationIndex = targetIndex + i
                 End If
                 Dim dragItemCopy = CType(selectedItem.Clone(), ListViewItem)
                 ListView1.Items.Insert(destinationIndex, dragItemCopy)
@@ -361,10 +356,10 @@ Partial Public Class Player
             ResetColumn()
         Catch ex As Exception
         End Try
-        If Not playcurrenttext = Nothing Then
+        If Not playingPath = Nothing Then
             ' FindItemWithText searches subitems too, so the match is on the stored path. The
             ' highlight removed in DragEnter is restored here.
-            lastindex = ListView1.FindItemWithText(playcurrenttext, True, 0).Index
+            lastindex = ListView1.FindItemWithText(playingPath, True, 0).Index
             ListView1.Items(lastindex).ForeColor = playingColor
         End If
     End Sub
@@ -392,8 +387,8 @@ Partial Public Class Player
         Select Case Asc(e.KeyChar)
             Case 13
                 On Error Resume Next
-                Dim r As Integer = ListView1.SelectedIndices.Item(0)
-                PlayFile(r)
+                Dim selectedIndex As Integer = ListView1.SelectedIndices.Item(0)
+                PlayFile(selectedIndex)
             Case Keys.Back
                 If ListView1.SelectedIndices.Count = 0 Then Exit Sub
                 Dim removeindex As Integer = ListView1.SelectedIndices.Item(0)
@@ -472,18 +467,18 @@ Partial Public Class Player
 #Region "Play by double click on items in listview"
     Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDoubleClick
         On Error Resume Next
-        Dim intePos As Integer = ListView1.SelectedIndices.Item(0)
-        PlayFile(intePos)
+        Dim selectedIndex As Integer = ListView1.SelectedIndices.Item(0)
+        PlayFile(selectedIndex)
     End Sub
 #End Region
 
 #Region "Get list item for edit on top"
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         On Error Resume Next
-        Dim intePos As Integer = ListView1.SelectedIndices.Item(0)
+        Dim selectedIndex As Integer = ListView1.SelectedIndices.Item(0)
         ' Column 4 holds the file path. With nothing selected, SelectedIndices is empty and the
         ' error is skipped.
-        filepath = ListView1.Items.Item(intePos).SubItems(4).Text
+        filepath = ListView1.Items.Item(selectedIndex).SubItems(4).Text
     End Sub
 #End Region
 

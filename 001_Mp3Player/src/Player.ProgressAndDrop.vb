@@ -33,13 +33,12 @@ Partial Public Class Player
                 playiconchage = True
             End If
 
-            Dim streamTime2 As New libZPlay.TStreamTime()
-            player.GetPosition(streamTime2)
+            Dim position As New libZPlay.TStreamTime()
+            player.GetPosition(position)
 
             ' Value is set only while it is below Maximum, because a value above Maximum throws.
-            ' Fix drops the fraction, so 12.9 seconds becomes 12.
-            If ProgressBar1.Maximum > CInt(Fix(streamTime2.sec)) Then
-                ProgressBar1.Value = Fix(streamTime2.sec)
+            If ProgressBar1.Maximum > position.sec Then
+                ProgressBar1.Value = position.sec
             End If
 
 
@@ -51,13 +50,10 @@ Partial Public Class Player
                 ProgressBar1.Style = ProgressBarStyle.Continuous
             End If
 
-            Dim itemscount As Integer = ListView1.Items.Count
-
-
 
             ' An explicit stop sets stoped, which keeps the playlist from advancing.
             If stoped = False Then
-                If lastindex < itemscount - 1 Then
+                If lastindex < ListView1.Items.Count - 1 Then
                     PlayFile(lastindex + 1)
                 Else
                     ' At the last item, repeat wraps around to the first track. Without repeat,
@@ -80,10 +76,10 @@ Partial Public Class Player
                 TaskbarManager.Instance.SetProgressState(TaskbarProgressBarState.NoProgress)
             End If
 
-            Dim streamTime2 As New libZPlay.TStreamTime()
-            player.GetPosition(streamTime2)
-            If ProgressBar1.Maximum > CInt(Fix(streamTime2.sec)) Then
-                ProgressBar1.Value = Fix(streamTime2.sec)
+            Dim position As New libZPlay.TStreamTime()
+            player.GetPosition(position)
+            If ProgressBar1.Maximum > position.sec Then
+                ProgressBar1.Value = position.sec
                 If My.Settings.taskprogress Then
                     TaskbarManager.Instance.SetProgressState(TaskbarProgressBarState.Normal)
                     ' The taskbar shows the same fraction as the bar. For example, a Value of 30
@@ -114,11 +110,11 @@ Partial Public Class Player
         Dim isaudio = False
         ' This first pass only checks whether any dropped file is audio. A drop with no audio
         ' files therefore leaves the current playlist untouched.
-        For Each fle In myFiles
+        For Each droppedFile In myFiles
             ' Comparing to Nothing in VB also skips empty strings.
-            If fle <> Nothing Then
+            If droppedFile <> Nothing Then
                 ' The extension is matched in any letter case, so ".Mp3" is accepted too.
-                If fle.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Or fle.EndsWith(".aac", StringComparison.OrdinalIgnoreCase) Then
+                If droppedFile.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Or droppedFile.EndsWith(".aac", StringComparison.OrdinalIgnoreCase) Then
                     isaudio = True
                 End If
             End If
@@ -126,11 +122,11 @@ Partial Public Class Player
         If isaudio Then
             ListClear()
             Lastitem = 0
-            For Each fle In myFiles
-                If fle <> Nothing Then
+            For Each droppedFile In myFiles
+                If droppedFile <> Nothing Then
 
-                    If fle.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Or fle.EndsWith(".aac", StringComparison.OrdinalIgnoreCase) Then
-                        addFile(fle)
+                    If droppedFile.EndsWith(".mp3", StringComparison.OrdinalIgnoreCase) Or droppedFile.EndsWith(".aac", StringComparison.OrdinalIgnoreCase) Then
+                        addFile(droppedFile)
                     End If
 
                 End If

@@ -5,25 +5,21 @@ Partial Public Class Player
 
     Private Sub ProgressBar1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Dim lbl_info As New libZPlay.TStreamInfo
-
-            player.GetStreamInfo(lbl_info)
-
-            ' The result is a position in seconds, not a percentage: it is scaled by the bar's
+            ' The target is a position in seconds: the cursor's share of the bar is scaled by its
             ' Maximum and stored in newpos.sec. VB "/" divides as floating point, and assigning to
             ' Int32 rounds. For example, with Width 200, Maximum 300 and X 50, the result is 75.
-            Dim percent As Int32 = (e.X / ProgressBar1.Width) * ProgressBar1.Maximum
+            Dim target As Int32 = (e.X / ProgressBar1.Width) * ProgressBar1.Maximum
             ' Dragging past either end of the bar clamps the seek target to the first or last
             ' second.
             If e.X > ProgressBar1.Width Then
-                percent = ProgressBar1.Maximum
+                target = ProgressBar1.Maximum
             End If
-            If e.X < 0 Then percent = 0
+            If e.X < 0 Then target = 0
             If e.X > 0 And e.X < ProgressBar1.Width Then
-                Dim per2 As Int32 = (e.X / ProgressBar1.Width) * ProgressBar1.Maximum + 1
-                ' per2 can reach Maximum + 1 near the right edge, which the bar would reject. So
+                Dim pastTarget As Int32 = (e.X / ProgressBar1.Width) * ProgressBar1.Maximum + 1
+                ' pastTarget can reach Maximum + 1 near the right edge, which the bar would reject. So
                 ' the full-bar case uses the step-back trick ending on Maximum instead.
-                If per2 > ProgressBar1.Maximum - 1 Then
+                If pastTarget > ProgressBar1.Maximum - 1 Then
                     ProgressBar1.Value = ProgressBar1.Maximum
                     ProgressBar1.Value = ProgressBar1.Maximum - 1
                     ProgressBar1.Value = ProgressBar1.Maximum
@@ -31,7 +27,7 @@ Partial Public Class Player
                     ' Setting one step above the target and then the target itself makes the bar
                     ' move backwards. The themed progress bar animates increases but draws
                     ' decreases at once, so the bar tracks the cursor without lag.
-                    ProgressBar1.Value = per2
+                    ProgressBar1.Value = pastTarget
                     ProgressBar1.Value = (e.X / ProgressBar1.Width) * ProgressBar1.Maximum
                 End If
             ElseIf e.X < 0 Or e.X = 0 Then
@@ -45,23 +41,23 @@ Partial Public Class Player
 
             ' newpos only changes while the left button is held. Its release seeks to whatever
             ' value was stored last.
-            newpos.sec = percent
+            newpos.sec = target
         End If
     End Sub
 
 
     Private Sub ProgressBar1_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseUp
-        Dim lbl_status As New libZPlay.TStreamStatus
+        Dim status As New libZPlay.TStreamStatus
         ' newpos is set only by the left button, so only its release seeks there.
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
 
         ' The status is read before seeking, so the pause state from before the seek is known.
-        player.GetStatus(lbl_status)
+        player.GetStatus(status)
         player.Seek(libZPlay.TTimeFormat.tfSecond, newpos, libZPlay.TSeekMethod.smFromBeginning)
 
         ' Pausing again keeps a paused track paused after the jump, and the taskbar shows the same
         ' state.
-        If lbl_status.fPause = True Then
+        If status.fPause = True Then
             player.PausePlayback()
             TaskbarManager.Instance.SetProgressState(TaskbarProgressBarState.Paused)
         End If
@@ -70,14 +66,13 @@ Partial Public Class Player
 
     Private Sub Label1_Click(sender As Object, e As System.EventArgs) Handles Label1.Click
         Panel_about.Visible = True
-        Dim lhWnd As IntPtr = Me.Handle
         Dim Marg As New MARGINS
         ' Margins of -1 on every side extend glass over the whole client area.
         Marg.Left = -1
         Marg.Right = -1
         Marg.Top = -1
         Marg.Bottom = -1
-        Dim obt = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+        DwmExtendFrameIntoClientArea(Handle, Marg)
         ' On a glass area, black pixels are drawn as glass, so the back colour must stay black for
         ' the effect to show.
         Me.BackColor = Color.Black
@@ -91,16 +86,14 @@ Partial Public Class Player
         ' equalizer or the playlist tab is active.
         If Me.Height > 240 Then
             If eqToolStrip.Checked = True Then
-                Dim lhWnd As IntPtr = Me.Handle
                 Dim Marg As New MARGINS
                 Marg.Left = -1
                 Marg.Right = -1
                 Marg.Top = -1
                 Marg.Bottom = -1
-                Dim obt = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+                DwmExtendFrameIntoClientArea(Handle, Marg)
                 Me.BackColor = Color.Black
             Else
-                Dim lhWnd As IntPtr = Me.Handle
                 Dim Marg As New MARGINS
                 ' These margins leave glass only around ListView1, so the list itself stays
                 ' opaque. For example, with a client width of 300, ListView1.Left 10 and Right
@@ -109,17 +102,16 @@ Partial Public Class Player
                 Marg.Right = Me.ClientRectangle.Right - ListView1.Right
                 Marg.Top = Me.ClientRectangle.Top + ListView1.Top
                 Marg.Bottom = Me.ClientRectangle.Bottom - ListView1.Bottom
-                Dim obt2 = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+                DwmExtendFrameIntoClientArea(Handle, Marg)
                 Me.BackColor = Color.Black
             End If
         Else
-            Dim lhWnd As IntPtr = Me.Handle
-            Dim Marg2 As New MARGINS
-            Marg2.Left = Me.ClientRectangle.Left + ListView1.Left
-            Marg2.Right = Me.ClientRectangle.Right - ListView1.Right
-            Marg2.Top = Me.ClientRectangle.Top + ListView1.Top
-            Marg2.Bottom = Me.ClientRectangle.Bottom - ListView1.Bottom
-            Dim obt2 = DwmExtendFrameIntoClientArea(lhWnd, Marg2)
+            Dim Marg As New MARGINS
+            Marg.Left = Me.ClientRectangle.Left + ListView1.Left
+            Marg.Right = Me.ClientRectangle.Right - ListView1.Right
+            Marg.Top = Me.ClientRectangle.Top + ListView1.Top
+            Marg.Bottom = Me.ClientRectangle.Bottom - ListView1.Bottom
+            DwmExtendFrameIntoClientArea(Handle, Marg)
             Me.BackColor = Color.Black
         End If
         
@@ -243,13 +235,12 @@ Partial Public Class Player
             Else
                 ' Glass is applied only once the animation ends, because the margins are measured
                 ' from ListView1's final position.
-                Dim lhWnd As IntPtr = Me.Handle
                 Dim Marg As New MARGINS
                 Marg.Left = Me.ClientRectangle.Left + ListView1.Left
                 Marg.Right = Me.ClientRectangle.Right - ListView1.Right
                 Marg.Top = Me.ClientRectangle.Top + ListView1.Top
                 Marg.Bottom = Me.ClientRectangle.Bottom - ListView1.Bottom
-                Dim obt2 = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+                DwmExtendFrameIntoClientArea(Handle, Marg)
                 Me.BackColor = Color.Black
                 listTimer.Enabled = False
             End If
@@ -261,13 +252,12 @@ Partial Public Class Player
                 ' to full glass.
                 Panel_about.Visible = False
 
-                Dim lhWnd As IntPtr = Me.Handle
                 Dim Marg As New MARGINS
                 Marg.Left = -1
                 Marg.Right = -1
                 Marg.Top = -1
                 Marg.Bottom = -1
-                Dim obt = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+                DwmExtendFrameIntoClientArea(Handle, Marg)
                 Me.BackColor = Color.Black
                 listTimer.Enabled = False
             End If
@@ -291,13 +281,12 @@ Partial Public Class Player
         eqToolStrip.Checked = True
         playlistToolStrip.Checked = False
         Panel_Eq.Visible = True
-        Dim lhWnd As IntPtr = Me.Handle
         Dim Marg As New MARGINS
         Marg.Left = -1
         Marg.Right = -1
         Marg.Top = -1
         Marg.Bottom = -1
-        Dim obt2 = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+        DwmExtendFrameIntoClientArea(Handle, Marg)
         Me.BackColor = Color.Black
     End Sub
 
@@ -305,13 +294,12 @@ Partial Public Class Player
         eqToolStrip.Checked = False
         playlistToolStrip.Checked = True
         Panel_Eq.Visible = False
-        Dim lhWnd As IntPtr = Me.Handle
         Dim Marg As New MARGINS
         Marg.Left = Me.ClientRectangle.Left + ListView1.Left
         Marg.Right = Me.ClientRectangle.Right - ListView1.Right
         Marg.Top = Me.ClientRectangle.Top + ListView1.Top
         Marg.Bottom = Me.ClientRectangle.Bottom - ListView1.Bottom
-        Dim obt2 = DwmExtendFrameIntoClientArea(lhWnd, Marg)
+        DwmExtendFrameIntoClientArea(Handle, Marg)
         Me.BackColor = Color.Black
     End Sub
 
@@ -350,11 +338,9 @@ Partial Public Class Player
             ' 70 units above the floor map to 20 frames. For example, a level of 65 gives 35, and
             ' 35 / 70 * 20 = 10, which shows frame 10. A level above 100 gives a number above 20;
             ' it matches no case, so the previous frame stays.
-            Dim num As Int32 = Math.Round((leftVu / 70) * 20)
-            Dim vol As Int32
-            player.GetPlayerVolume(vol, vol)
- 
-            Select Case num
+            Dim frame As Int32 = Math.Round((leftVu / 70) * 20)
+
+            Select Case frame
                 Case 0
                     Panel3.BackgroundImage = Nothing
                 Case 1

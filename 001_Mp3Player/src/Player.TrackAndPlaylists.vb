@@ -17,7 +17,7 @@ Partial Public Class Player
         player.GetStreamInfo(Streaminfo)
         ' The bar's maximum is the track length in whole seconds, so the position must be given in
         ' seconds too.
-        ProgressBar1.Maximum = Fix(CLng(Streaminfo.Length.Sec))
+        ProgressBar1.Maximum = Streaminfo.Length.sec
 
 
         draw_Time.Enabled = True
@@ -34,12 +34,12 @@ Partial Public Class Player
         lblTitle.Text = title_name
         lblArtist.Text = artist_name
 
-        Dim ftag As New Mp3Player.libZPlay.TID3InfoEx
-        player.LoadID3Ex(ftag, True)
+        Dim id3Info As New Mp3Player.libZPlay.TID3InfoEx
+        player.LoadID3Ex(id3Info, True)
         ' cover is set in both branches: to the tag picture, or to the default image when there is
         ' none. The icon drawing below needs it.
-        If ftag.Picture.PicturePresent = True Then
-            PictureBox1.Image = ftag.Picture.Bitmap
+        If id3Info.Picture.PicturePresent = True Then
+            PictureBox1.Image = id3Info.Picture.Bitmap
             cover = PictureBox1.Image
         Else
             PictureBox1.Image = Nothing
@@ -86,15 +86,15 @@ Partial Public Class Player
         GC.Collect()
         PictureBox1.Image.Save(System.IO.Path.GetFullPath(AplicationFolder & "cover.jpg"))
         ' Stores the path of the saved cover under the current user's registry key.
-        Dim s3 As String = "HKEY_CURRENT_USER\software\Torsanix\Aero Glass Player"
-        My.Computer.Registry.SetValue(s3, "Cover", AplicationFolder & "cover.jpg")
+        Dim regKey As String = "HKEY_CURRENT_USER\software\Torsanix\Aero Glass Player"
+        My.Computer.Registry.SetValue(regKey, "Cover", AplicationFolder & "cover.jpg")
 
     End Sub
     Private Sub shuffleSong()
-        Dim n As Integer
+        Dim pick As Integer
         Dim rnd As New Random()
         Dim k As Integer
-        Dim li As String
+        Dim playingPath As String
         If ListView1.Items.Count > 0 Then
             shuffleNumbers.Clear()
             For m As Integer = 0 To ListView1.Items.Count - 1
@@ -104,18 +104,16 @@ Partial Public Class Player
             ' Each row takes one random number from the remaining pool, and that number is then
             ' removed. So column 0 ends up holding every number from 0 to Count-1 exactly once.
             For i As Integer = 0 To ListView1.Items.Count - 1
-                n = rnd.Next(0, shuffleNumbers.Count)
-                ListView1.Items(i).SubItems(0).Text = shuffleNumbers(n)
-                shuffleNumbers.RemoveAt(n)
+                pick = rnd.Next(0, shuffleNumbers.Count)
+                ListView1.Items(i).SubItems(0).Text = shuffleNumbers(pick)
+                shuffleNumbers.RemoveAt(pick)
             Next
 
             ListView1.Items(lastindex).ForeColor = Me.ListView1.ForeColor
             ' The path of the playing row is saved before sorting, because sorting moves rows and
             ' makes lastindex point at a different item.
-            li = ListView1.Items(lastindex).SubItems(4).Text
-            Dim clm As Integer = 0
-            Dim sortord As SortOrder = SortOrder.Ascending
-            ListView1.ListViewItemSorter = New ListViewComparer(clm, sortord)
+            playingPath = ListView1.Items(lastindex).SubItems(4).Text
+            ListView1.ListViewItemSorter = New ListViewComparer(0, SortOrder.Ascending)
             ' Sorting on column 0 puts the rows in their shuffled order. Column 1 is then
             ' renumbered from 1 to Count to match.
             ListView1.Sort()
@@ -124,10 +122,10 @@ Partial Public Class Player
             Next
             titleon = False
             Call ResetColumn()
-            If li <> Nothing Then
+            If playingPath <> Nothing Then
                 ' Finds the playing track again by its path, so the highlight follows it to its
                 ' new row.
-                lastindex = ListView1.FindItemWithText(li, True, 0).Index
+                lastindex = ListView1.FindItemWithText(playingPath, True, 0).Index
                 ListView1.Items(lastindex).ForeColor = playingColor
             End If
             T_SortingColumn = Nothing
@@ -252,48 +250,35 @@ Partial Public Class Player
     End Sub
 
     Private Function GetAppPath() As String
-        Dim s As String
-        s = System.Reflection.Assembly.GetExecutingAssembly.Location
-        Return s
+        Return System.Reflection.Assembly.GetExecutingAssembly.Location
     End Function
     Public Shared Function FormatBitrate(ByVal bps As Long) As String  ' for bit per second
-        Dim tempVal As Double
-
         ' Ranges are bounded by powers of two but divided by powers of ten. For example, 128000
         ' bps falls in 1024..1048575 and becomes "128 Kbps". 1,048,576 bps gives "1 Mbps". Values
         ' of 1e9 or more are tested first, so they are always Gbps. Negative input returns "".
         If bps >= 1000000000 Then
-            tempVal = bps / 1000000000
-            Return [String].Format("{0:N0}", tempVal) & " Gbps"
+            Return String.Format("{0:N0}", bps / 1000000000) & " Gbps"
         ElseIf (bps >= 1048576) And (bps <= 1073741823) Then
-            tempVal = bps / 1000000
-            Return [String].Format("{0:N0}", tempVal) & " Mbps"
+            Return String.Format("{0:N0}", bps / 1000000) & " Mbps"
         ElseIf (bps >= 1024) And (bps <= 1048575) Then
-            tempVal = bps / 1000
-            Return [String].Format("{0:N0}", tempVal) & " Kbps"
+            Return String.Format("{0:N0}", bps / 1000) & " Kbps"
         ElseIf (bps >= 0) And (bps <= 1023) Then
-            tempVal = bps
-            Return [String].Format("{0:N0}", bps) & " bps"
+            Return String.Format("{0:N0}", bps) & " bps"
         End If
 
         Return ""
     End Function
     Private Shared Function FormatHertz(ByVal hertz As Double) As String
-        Dim tempVal As Double
         ' Same bands as FormatBitrate, but with two decimals. For example, 44100 gives "44.10
         ' KHz".
         If hertz >= 1000000000 Then
-            tempVal = hertz / 1000000000
-            Return [String].Format("{0:N2}", tempVal) + " GHz"
+            Return String.Format("{0:N2}", hertz / 1000000000) + " GHz"
         ElseIf (hertz >= 1048576) And (hertz <= 1073741823) Then
-            tempVal = hertz / 1000000
-            Return [String].Format("{0:N2}", tempVal) + " MHz"
+            Return String.Format("{0:N2}", hertz / 1000000) + " MHz"
         ElseIf (hertz >= 1024) And (hertz <= 1048575) Then
-            tempVal = hertz / 1000
-            Return [String].Format("{0:N2}", tempVal) + " KHz"
+            Return String.Format("{0:N2}", hertz / 1000) + " KHz"
         ElseIf (hertz >= 0) And (hertz <= 1023) Then
-            tempVal = hertz
-            Return [String].Format("{0:N0}", hertz) + " Hz"
+            Return String.Format("{0:N0}", hertz) + " Hz"
         End If
         Return ""
     End Function
@@ -370,30 +355,30 @@ Partial Public Class Player
                 ' updateCheck, later calls do nothing.
                 If DateDiff(DateInterval.Day, My.Settings.updateDATE, System.DateTime.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) > 1 Then
                     If My.Settings.updateCheck = False Then
-                        Dim SVs As New WebClient()
-                        SVs.DownloadFile(My.Settings.updateAddress, AplicationFolder & "update.txt")
+                        Dim client As New WebClient()
+                        client.DownloadFile(My.Settings.updateAddress, AplicationFolder & "update.txt")
                         Dim fs As New FileStream(AplicationFolder & "update.txt", FileMode.Open, FileAccess.Read)
                         Dim sr As New StreamReader(fs)
                         sr.BaseStream.Seek(0, SeekOrigin.Begin)
-                        Dim ss As String = Nothing
-                        Dim i As Integer
-                        Dim VS As String
-                        Dim DL As String
+                        Dim content As String = Nothing
+                        Dim separator As Integer
+                        Dim version As String
+                        Dim link As String
                         While (sr.Peek() > -1)
-                            ss &= sr.ReadLine()
+                            content &= sr.ReadLine()
                         End While
                         sr.Close() ' also closes fs, so update.txt is not left locked
                         ' The lines of the file are joined with no separator and split at the
                         ' first "|" into version and link. A file with no "|" makes Substring
                         ' throw, and the empty Catch hides that.
-                        i = ss.IndexOf("|", 0)
-                        VS = ss.Substring(0, i)
-                        DL = ss.Substring(i + 1, (ss.Length - i - 1))
-                        If VS = My.Application.Info.Version.ToString() Then
+                        separator = content.IndexOf("|", 0)
+                        version = content.Substring(0, separator)
+                        link = content.Substring(separator + 1, (content.Length - separator - 1))
+                        If version = My.Application.Info.Version.ToString() Then
                         Else
-                            If MsgBox("A New Version (" & VS & ") is Available. Do you want to Download it.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                If DL.StartsWith("http://", StringComparison.OrdinalIgnoreCase) Or DL.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
-                                    Process.Start(DL)
+                            If MsgBox("A New Version (" & version & ") is Available. Do you want to Download it.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                                If link.StartsWith("http://", StringComparison.OrdinalIgnoreCase) Or link.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
+                                    Process.Start(link)
                                 End If
                             End If
 
@@ -457,14 +442,14 @@ Partial Public Class Player
             playlistToolStrip.Visible = True
             eqToolStrip.Visible = True
             Label1.Visible = True
-            Dim NarrowMargin As New Padding
-            NarrowMargin.Left = 10
-            NarrowMargin.Top = 1
-            NarrowMargin.Bottom = 2
-            NarrowMargin.Right = 0
+            Dim stripMargin As New Padding
+            stripMargin.Left = 10
+            stripMargin.Top = 1
+            stripMargin.Bottom = 2
+            stripMargin.Right = 0
 
 
-            ShowPlaylist.Margin = NarrowMargin
+            ShowPlaylist.Margin = stripMargin
             playlistToolStrip.Checked = True
             eqToolStrip.Checked = False
         Else
@@ -472,14 +457,14 @@ Partial Public Class Player
             playlistToolStrip.Visible = False
             eqToolStrip.Visible = False
             Label1.Visible = False
-            Dim NarrowMargin As New Padding
-            NarrowMargin.Left = 163
-            NarrowMargin.Top = 1
-            NarrowMargin.Bottom = 2
-            NarrowMargin.Right = 0
+            Dim stripMargin As New Padding
+            stripMargin.Left = 163
+            stripMargin.Top = 1
+            stripMargin.Bottom = 2
+            stripMargin.Right = 0
 
 
-            ShowPlaylist.Margin = NarrowMargin
+            ShowPlaylist.Margin = stripMargin
             showto_pannel = False
         End If
         ToolStrip1.PerformLayout() ' Mono lays the strip out before the new margin counts
@@ -696,9 +681,8 @@ Partial Public Class Player
         Dim result As DialogResult
         result = OpenFileDialog.ShowDialog()
         If result = DialogResult.OK Then
-            Dim filez As String
-            For Each filez In OpenFileDialog.FileNames
-                addFile(filez)
+            For Each fileName As String In OpenFileDialog.FileNames
+                addFile(fileName)
             Next
         End If
         Call ResetColumn()
