@@ -44,7 +44,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
     ByVal y As Integer) As Integer
 
     End Function
-    ' Razširiti okvir Windows v odjemalskega obm
+    ' Extends the window frame into the client area
     <DllImport("dwmapi.dll")> _
     Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As MARGINS) As Integer
     End Function
@@ -57,9 +57,7 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
         mar.Right = -1
         mar.Top = -1
         mar.Bottom = -1
-        Dim hWnd As IntPtr = Me.Handle
-
-        Dim inthere As Integer = DwmExtendFrameIntoClientArea(hWnd, mar)
+        DwmExtendFrameIntoClientArea(Handle, mar)
 
         ' On the extended glass, black client pixels are drawn as glass.
         Me.BackColor = Color.Black
@@ -83,17 +81,17 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
         Label1.Text = readtitle
         Dim width As Integer = 0
         Dim gg As Graphics = Label1.CreateGraphics
-        Dim smerindex As SizeF = gg.MeasureString(Label1.Text, Label1.Font)
+        Dim textSize As SizeF = gg.MeasureString(Label1.Text, Label1.Font)
         Dim scaled As Boolean = False
         ' Label1 is hidden and used only for measuring. One character is dropped at a time until
         ' the text with the ellipsis it then gets fits its 254-pixel width.
-        While label1.width < smerindex.Width
+        While label1.width < textSize.Width
             label1.Text = Label1.Text.Substring(0, Label1.Text.Length - 1)
-            smerindex = gg.MeasureString(Label1.Text & "...", Label1.Font)
+            textSize = gg.MeasureString(Label1.Text & "...", Label1.Font)
             scaled = True
         End While
         gg.Dispose()
-        width = CInt(smerindex.Width)
+        width = CInt(textSize.Width)
         ' The ellipsis goes only into the drawn string; the label keeps the trimmed text.
         If scaled = True Then readtitle = Label1.Text + "..."
         Dim blackPen As Pen = New Pen(Color.Black, 1)
@@ -104,16 +102,16 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
         If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = New Bitmap(Math.Max(width, 1), PictureBox1.Height)
         Dim g As Graphics = Graphics.FromImage(PictureBox1.Image)
-        Dim p2 As GraphicsPath = New GraphicsPath
+        Dim textPath As GraphicsPath = New GraphicsPath
         Dim family As New FontFamily("Segoe UI")
         ' Size 18 matches Label1's 18-pixel font, so the path is as wide as the text that was
         ' measured. The translucent black outline keeps the white fill readable on glass.
-        p2.AddString(readtitle, family, 0, 18.0, New Point(0, 0), StringFormat.GenericTypographic)
+        textPath.AddString(readtitle, family, 0, 18.0, New Point(0, 0), StringFormat.GenericTypographic)
         g.SmoothingMode = SmoothingMode.AntiAlias
         g.Clear(Color.FromArgb(1, 0, 0, 0))
-        g.DrawPath(blackPen, p2)
-        g.FillPath(Brushes.White, p2)
-        p2.Dispose()
+        g.DrawPath(blackPen, textPath)
+        g.FillPath(Brushes.White, textPath)
+        textPath.Dispose()
         g.Dispose()
         family.Dispose()
         blackPen.Dispose()
@@ -124,17 +122,17 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
 
             ' Any failure reading the cover path or image is swallowed, and the previous cover
             ' stays.
-            Dim covertiti As String = My.Computer.Registry.GetValue(reg, "Cover", "")
-            Dim fs As New MemoryStream(File.ReadAllBytes(covertiti))
+            Dim coverPath As String = My.Computer.Registry.GetValue(reg, "Cover", "")
+            Dim coverStream As New MemoryStream(File.ReadAllBytes(coverPath))
             Dim vImage As Image
-            vImage = Image.FromStream(fs)
+            vImage = Image.FromStream(coverStream)
 
             ' The ImageList keeps its own copy of the image. The stream can then be closed, the
             ' source disposed and the list cleared while Panel2 keeps showing the cover, and the
             ' file is not left open.
             ImageList1.Images.Add(vImage)
             Panel2.BackgroundImage = ImageList1.Images(ImageList1.Images.Count - 1)
-            fs.Close()
+            coverStream.Close()
             vImage.Dispose()
             ImageList1.Images.Clear()
         Catch ex As Exception
@@ -154,28 +152,28 @@ Friend Shared Function WindowFromPoint(ByVal x As Integer, _
             Label2.Text = readartist
             Dim width As Integer = 0
             Dim gg As Graphics = Label2.CreateGraphics
-            Dim smerindex As SizeF = gg.MeasureString(Label2.Text, Label2.Font)
+            Dim textSize As SizeF = gg.MeasureString(Label2.Text, Label2.Font)
             Dim scaled As Boolean = False
-            While Label2.width < smerindex.Width
+            While Label2.width < textSize.Width
                 Label2.Text = Label2.Text.Substring(0, Label2.Text.Length - 1)
-                smerindex = gg.MeasureString(Label2.Text & "...", Label2.Font)
+                textSize = gg.MeasureString(Label2.Text & "...", Label2.Font)
                 scaled = True
             End While
             gg.Dispose()
-            width = CInt(smerindex.Width)
+            width = CInt(textSize.Width)
             If scaled = True Then readartist = Label2.Text + "..."
             Dim blackPen As Pen = New Pen(Color.Black, 1)
             blackPen.Color = Color.FromArgb(180, 0, 0, 0)
             PictureBox2.Image = New Bitmap(width, PictureBox2.Height)
             Dim g As Graphics = Graphics.FromImage(PictureBox2.Image)
-            Dim p2 As GraphicsPath = New GraphicsPath
+            Dim textPath As GraphicsPath = New GraphicsPath
             Dim family As New FontFamily("Segoe UI")
-            p2.AddString(readartist, family, 0, 16.0, New Point(0, 0), StringFormat.GenericTypographic)
+            textPath.AddString(readartist, family, 0, 16.0, New Point(0, 0), StringFormat.GenericTypographic)
             g.SmoothingMode = SmoothingMode.AntiAlias
             g.Clear(Color.FromArgb(1, 0, 0, 0))
-            g.DrawPath(blackPen, p2)
-            g.FillPath(Brushes.White, p2)
-            p2.Dispose()
+            g.DrawPath(blackPen, textPath)
+            g.FillPath(Brushes.White, textPath)
+            textPath.Dispose()
             g.Dispose()
             family.Dispose()
             blackPen.Dispose()
@@ -345,23 +343,23 @@ Friend Shared Function GetWindowTextLength(ByVal hwnd As Integer) As Integer
     Private Function BringToTop2() As Boolean
         ' Get the handle to the current foreground window
         ' Is our window the active window?
-        Dim ar As Long
-        Dim spodni As String = ""
-        Dim vrhu As String = ""
+        Dim foregroundWindow As Long
+        Dim topRightText As String = ""
+        Dim topLeftText As String = ""
         ' These are the texts of the windows at the top-right and top-left corners of the primary
         ' screen. Either being "FolderView" keeps the form topmost.
-        Dim zgoraj As Integer = WindowFromPoint(Screen.PrimaryScreen.Bounds.Width - 1, 0)
-        spodni = WindowText(zgoraj)
-        Dim spodaj As Integer = WindowFromPoint(0, 0)
-        vrhu = WindowText(spodaj)
-        ar = GetForegroundWindow()
-        Dim artype As String = GetWindowTitle2(ar)
-        If m_LastHwnd = ar Then
-        ElseIf artype = "1" Then
-            If spodni = "FolderView" Then
+        Dim topRightWindow As Integer = WindowFromPoint(Screen.PrimaryScreen.Bounds.Width - 1, 0)
+        topRightText = WindowText(topRightWindow)
+        Dim topLeftWindow As Integer = WindowFromPoint(0, 0)
+        topLeftText = WindowText(topLeftWindow)
+        foregroundWindow = GetForegroundWindow()
+        Dim foregroundTitle As String = GetWindowTitle2(foregroundWindow)
+        If m_LastHwnd = foregroundWindow Then
+        ElseIf foregroundTitle = "1" Then
+            If topRightText = "FolderView" Then
                 TopMost = True
                 Return True
-            ElseIf vrhu = "FolderView" Then
+            ElseIf topLeftText = "FolderView" Then
                 TopMost = True
                 Return True
             ElseIf TopMost = True Then
@@ -371,7 +369,7 @@ Friend Shared Function GetWindowTextLength(ByVal hwnd As Integer) As Integer
                 Return False
             End If
 
-        ElseIf ar = Me.Handle.ToString Or artype = "DPClient" Then
+        ElseIf foregroundWindow = Me.Handle.ToString Or foregroundTitle = "DPClient" Then
 
         ElseIf TopMost = True Then
             TopMost = False
